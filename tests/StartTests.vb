@@ -12,8 +12,7 @@ Public Class StartTests
         Next
         Assert.That(Menue, Has.Some.Contains("Turnier"))
         Assert.That(Menue, Has.Some.Contains("Ende"))
-        Dim Texte As New System.Resources.ResourceManager("Stockturnier.Resources", GetType(FrmMain).Assembly)
-        Assert.That(Texte.GetString("Spalte_Verein"), [Is].EqualTo("Verein"))
+        Assert.That(Stockturnier.My.Resources.Spalte_Verein, [Is].EqualTo("Verein"))
         Haupt.Dispose()
     End Sub
 End Class
