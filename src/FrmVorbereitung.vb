@@ -236,9 +236,9 @@ Public Class FrmVorbereitung
 
                 PubTurnier.MyDateiKuerzel = TxtDateiKuerzel.Text
                 PubTurnier.XMLSerialize(savedialog.FileName) ' save whole data here
-                ' Keeps the folder including its trailing backslash, e.g. "D:\Daten\cup.turxml"
+                ' Keeps the folder including its trailing separator, e.g. "D:\Daten\cup.turxml"
                 ' gives "D:\Daten\". Logo loading later appends bare file names to it.
-                Data_file_path = savedialog.FileName.Substring(0, savedialog.FileName.LastIndexOf("\") + 1)
+                Data_file_path = savedialog.FileName.Substring(0, savedialog.FileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
             End With
             ' After a save the rating menu becomes available while the evaluation menu stays off.
             ' The cached starter and result data are dropped so nothing from a previous tournament
@@ -273,7 +273,7 @@ Public Class FrmVorbereitung
                     ' PubTurnier is replaced as a whole. Data_file_path must be set before
                     ' DatenInMaske runs, because DatenInMaske loads the logos from that folder.
                     PubTurnier = TurnierDaten.XmlDeserialize(.FileName)
-                    Data_file_path = .FileName.Substring(0, .FileName.LastIndexOf("\") + 1)
+                    Data_file_path = .FileName.Substring(0, .FileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                     DatenInMaske(PubTurnier)
                     ' As with saving, the prefix shown comes from the chosen file name.
                     ' DatenInMaske does not fill this box from the file's stored prefix.
@@ -295,9 +295,9 @@ Public Class FrmVorbereitung
     End Sub
     '############# get_filename(io_strPath). #################################
     Private Function GetFilename(ByRef io_strPath As String) As String
-        ' Returns the part after the last backslash, e.g. "D:\Daten\logo.jpg" gives "logo.jpg". A
-        ' string without a backslash comes back whole, and the ByRef argument is not modified.
-        Dim strArray As String() = Split(io_strPath, "\")
+        ' Returns the part after the last separator, e.g. "D:\Daten\logo.jpg" gives "logo.jpg". A
+        ' string without a separator comes back whole, and the ByRef argument is not modified.
+        Dim strArray As String() = Split(io_strPath, IO.Path.DirectorySeparatorChar)
         Dim i As Integer = UBound(strArray)
         Return strArray(i)
     End Function

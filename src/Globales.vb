@@ -421,7 +421,7 @@ Module Globales
     Public PrintArray_15auf7b() As Integer = {1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 0}
 
     ''' <summary>
-    ''' Returns the file name of a Windows path without its folder and without anything from the
+    ''' Returns the file name of a path without its folder and without anything from the
     ''' first dot on. The ByRef argument is never assigned here, so the caller's variable is left
     ''' unchanged.
     ''' </summary>
@@ -429,9 +429,8 @@ Module Globales
         Dim TempArray() As String
         Dim lngInd As Integer
 
-        ' Only the part after the last backslash is kept; forward slashes are not treated as
-        ' separators.
-        TempArray = Split(io_strPath, "\")
+        ' Only the part after the last directory separator of this system is kept.
+        TempArray = Split(io_strPath, IO.Path.DirectorySeparatorChar)
         lngInd = UBound(TempArray)
         ' Splitting on every dot and keeping element 0 drops all extensions:
         ' "D:\Daten\Herbst.Cup.turxml" yields "Herbst", not "Herbst.Cup".
