@@ -155,6 +155,7 @@ Public Class FrmMain
                         TsmBahnkartenDrucken.Enabled = True
                     End If
                 Else
+                    locStarter_Gesamt = New StarterGesamt
                     TsmStarterlisteDrucken.Enabled = False
                     TsmTurnierQuittungen.Enabled = False
                     TsmKehrkartenDrucken.Enabled = False
