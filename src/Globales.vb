@@ -618,8 +618,8 @@ Module Globales
     End Function
     ''' <summary>
     ''' Returns a game count written as a literal per plan key; it is not read from the pairing
-    ''' tables, so a changed table needs its count changed here as well. The key set differs from
-    ''' GetSpiegel: "2auf1" is listed only here, while "8auf3" and "10auf5" are listed only there.
+    ''' tables, so a changed table needs its count changed here as well. The count is the number in
+    ''' the table's header group ("SP09" gives 9); "2auf1" is listed here but not in GetSpiegel.
     ''' </summary>
     Public Function GetAnzahlSpiele(Spielplan As String) As Integer
         Select Case Spielplan
@@ -628,9 +628,9 @@ Module Globales
             Case "3auf1"
                 Return 3
             Case "4auf2"
-                Return 5
-            Case "5auf2"
                 Return 3
+            Case "5auf2"
+                Return 5
             Case "6auf3"
                 Return 5
             Case "7auf3"
@@ -641,6 +641,10 @@ Module Globales
                 Return 9
             Case "10auf4"
                 Return 12
+            Case "10auf5"
+                Return 9
+            Case "8auf3"
+                Return 10
             Case "11auf5"
                 Return 11
             Case "12auf6"
