@@ -1,5 +1,5 @@
 ' Builds and shows the standings of the loaded tournament. On load, one Auswertungs_Daten record
-' per start number is filled from FrmBewertung.GetSumme_Startnr and stored in
+' per start number is summed from the tournament's scores in locBW_Gesamt and stored in
 ' locAuswertungsListe_Gesamt. Bubble_Okt22 sorts that collection by rank, and ElementeDarstellen
 ' redraws it into the ListView. Column clicks re-sort the collection and redraw it in the same
 ' way. Printing and CSV export read the ListView rows rather than the collection, so both follow
@@ -56,10 +56,6 @@ Public Class FrmAuswertung
 
             ' Raises the Load event only after the title has been set.
             MyBase.OnLoad(e)
-            ' FrmBewertung stays open while AuswertungInListe reads its sums through
-            ' GetSumme_Startnr, and it is closed again once the list is built.
-            FrmBewertung.Show()
-            FrmBewertung.MinimizeBox = True
             Call Vorbereitungen()
             locAuswertungsListe_Gesamt.Clear()
             LvwAuswertungsliste.BeginUpdate()
@@ -86,7 +82,6 @@ Public Class FrmAuswertung
             locAuswertungsListe_Gesamt.Bubble_Okt22(locSpalte)
             tssl1.Text = "Sortiert nach: 1.Spielpunkten, 2.Differenz, 3.Stockpunkten, 4.direkter Vergleich"
             ElementeDarstellen()
-            FrmBewertung.Close()
             LvwAuswertungsliste.EndUpdate()
             If LogoFileName <> Nothing Then
                 ' The logo is drawn 65 pixels wide and keeps its aspect ratio: a 200x100 image
@@ -131,10 +126,16 @@ Public Class FrmAuswertung
         Element.StartNr = I.ToString
         Element.Verein = GetVerein4StarterNr(I.ToString)    'Name des SV
         Element.Kreis = GetKreiStarterNr(I.ToString)        'Kreisname
-        Element.SpielpunkteA = FrmBewertung.GetSumme_Startnr(I, 3)   'Spielpunkte (aktuelle Summe für die Startnummer I)"
-        Element.SpielpunkteB = FrmBewertung.GetSumme_Startnr(I, 4)   'Spielpunkte des Gegners
-        Element.StockpunkteA = FrmBewertung.GetSumme_Startnr(I, 5)   'Stockpunkte
-        Element.StockpunkteB = FrmBewertung.GetSumme_Startnr(I, 6)
+        ' Sums over every game of start number I, as left or as right starter, own values in A.
+        For Each BW As BW_Daten In locBW_Gesamt
+            If BW.StartNrLinks = I Then
+                Element.SpielpunkteA += BW.SpielPunkteLinks : Element.SpielpunkteB += BW.SpielPunkteRechts
+                Element.StockpunkteA += BW.StockPunkteLinks : Element.StockpunkteB += BW.StockPunkteRechts
+            ElseIf BW.StartNrRechts = I Then
+                Element.SpielpunkteA += BW.SpielPunkteRechts : Element.SpielpunkteB += BW.SpielPunkteLinks
+                Element.StockpunkteA += BW.StockPunkteRechts : Element.StockpunkteB += BW.StockPunkteLinks
+            End If
+        Next
         ' Example: 40 own stock points against 25 gives a difference of 15; a negative value means
         ' more points were conceded than scored.
         Dim locStockDifferenz As Int32 = Element.StockpunkteA - Element.StockpunkteB
@@ -146,16 +147,17 @@ Public Class FrmAuswertung
     End Sub
 
     Private Sub LvwAuswertungsliste_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles LvwAuswertungsliste.ColumnClick
-        ' The clicked column index is used directly as the sort key, so the enum values must
-        ' follow the column order set up in Vorbereitungen.
+        ' The clicked column index is used as the sort key; column 8 holds the difference, whose
+        ' enum value is 9.
         Dim Spalte As AW_SortierenNach = CType(e.Column, AW_SortierenNach)
+        If Spalte = AW_SortierenNach.Stockquote Then Spalte = AW_SortierenNach.StockDifferenz
         locAuswertungsListe_Gesamt.Bubble_Okt22(Spalte)
         ElementeDarstellen()
-        ' Val on the enum yields its number. Columns 1, 2, 4 and 6 report a sort, while 3, 5 and 7
+        ' Val on the enum yields its number. Columns 1, 2, 4, 6 and 8 report a sort, while 3, 5 and 7
         ' (district and the opponent values) report that the sort is unsupported. The status text
         ' is only chosen after Bubble_Okt22 has already run.
         Dim x As Double = Val(Spalte)
-        If x = 1 OrElse x = 2 OrElse x = 4 OrElse x = 6 Then
+        If x = 1 OrElse x = 2 OrElse x = 4 OrElse x = 6 OrElse x = 9 Then
             tssl1.Text = "Sortiert nach " & Spalte.ToString
         ElseIf x = 3 OrElse x = 5 OrElse x = 7 Then
             tssl1.Text = "Sortieren nach " & Spalte.ToString & " wird nicht unterstützt."
