@@ -102,9 +102,11 @@ Public Class FrmBewertungBearbeiten
             End Using
 
         Catch ex As Exception
-            ' Any exception, such as a malformed plan string, ends in this message box. The caller
-            ' still receives the record, filled only as far as it got.
+            ' Any exception, such as a malformed plan string or an empty points box, ends in this
+            ' message box. The caller receives game number 0, as on cancel, so no half-filled
+            ' record is added.
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehlende Daten")
+            myneueBewertung.SpielNr = 0
             Me.Close()
             Return myneueBewertung
         End Try
@@ -128,15 +130,14 @@ Public Class FrmBewertungBearbeiten
 
                 ' Combobox mit Spielnummern füllen
                 cmBSpielnr.Items.Clear()
-                ' The counts here come from single characters of the plan string. For "4auf2",
-                ' character 0 gives 4 games and character 4 gives 2 lanes. Val turns each
-                ' character into a number.
-                For iSpiele As Integer = 0 To Val(Globales.Spielplan(0)) - 1
+                ' The counts are parsed as in NeueBewertungen: the games from the table's first
+                ' entry ("SP12" gives 12), the lanes from the number after "auf".
+                For iSpiele As Integer = 0 To CInt(GetStarterBySpiegel(Globales.Spielplan, "1", "1").Split(",")(4).Substring(2)) - 1
                     cmBSpielnr.Items.Add(Str(iSpiele + 1))
                 Next
                 ' Combobox mit Bahnnummern füllen
                 cmbBahnNr.Items.Clear()
-                For iBahnen As Integer = 0 To Val(Globales.Spielplan(4)) - 1
+                For iBahnen As Integer = 0 To CInt(Globales.Spielplan.Substring(Globales.Spielplan.IndexOf("auf") + 3)) - 1
                     cmbBahnNr.Items.Add(Str(iBahnen + 1))
                 Next
                 ' DatenInMaske fills the input boxes with the stored stock points, which are the
@@ -305,9 +306,9 @@ Public Class FrmBewertungBearbeiten
                 ' throws and the Catch below shows the message and closes the dialog.
                 If locstarter.Length < 19 Then
                     Starterstring = locstarter.Split(",")
-                    ' An empty start number on either side means this lane is not used in this
-                    ' game.
-                    If Starterstring(0) = "" Or Starterstring(1) = "" Then
+                    ' An empty start number ("-" in "8auf3") on either side means this lane is
+                    ' not used in this game.
+                    If Starterstring(0) = "" Or Starterstring(1) = "" Or Starterstring(0) = "-" Then
                         TxtHinweise.Text = "bei dem aktuellem Spiel ist die gewählte Bahn unbesetzt" & vbNewLine
                         TxtHinweise.Visible = True
 
@@ -322,9 +323,9 @@ Public Class FrmBewertungBearbeiten
                         LblVereinsNameLinks.Text = Globales.GetVerein4StarterNr(LblStartNrLinks.Text)
                         LblVereinsnameRechts.Text = Globales.GetVerein4StarterNr(LblStartNrRechts.Text)
                         LblAussetzer.Text = "Aussetzer hat Mannschaft " & Starterstring(2)
-                        ' Only the "10auf4" plan uses the fourth field as a second team sitting
-                        ' out, and only when that field is not empty.
-                        If Globales.Spielplan = "10auf4" Then
+                        ' Only the "10auf4" and "8auf3" plans use the fourth field as a second
+                        ' team sitting out, and only when that field is not empty.
+                        If Globales.Spielplan = "10auf4" Or Globales.Spielplan = "8auf3" Then
                             If Starterstring(3) > Nothing Then
                                 LblAussetzer.Text += " und " + Starterstring(3)
                             End If
@@ -380,10 +381,11 @@ Public Class FrmBewertungBearbeiten
 
     ''' <summary>
     ''' Builds the start-list string for one game and lane from the table Spiegel_ plus the plan
-    ''' name. Each lane takes four table slots (five for "10auf4"), each game takes one block of
-    ''' lanes times slots, and slot 0 is read on every call. The fields are joined as base, base+1,
-    ''' base+2, base-1 (base+3 for "10auf4") and slot 0. Example: "4auf2", game 2, lane 2 gives base
-    ''' = 1*8 + 1*4 + 1 = 13, so slots 13, 14, 15, 12 and 0 are joined.
+    ''' name. Each lane takes four table slots (five for "10auf4", seven for "8auf3"), each game
+    ''' takes one block of lanes times slots, and slot 0 is read on every call. The fields are
+    ''' joined as base, base+1, base+2, base-1 (base+3 for "10auf4" and "8auf3") and slot 0.
+    ''' Example: "4auf2", game 2, lane 2 gives base = 1*8 + 1*4 + 1 = 13, so slots 13, 14, 15, 12
+    ''' and 0 are joined.
     ''' </summary>
     Private Function GetStarterBySpiegel(Spielplan As String, Spielnr As String, BahnNr As String) As String
         Dim Spiegel As String = "Spiegel_" & Spielplan
@@ -418,6 +420,10 @@ Public Class FrmBewertungBearbeiten
                 myspielnr = (CInt(Spielnr) - 1) * 12 + (CInt(BahnNr) - 1) * 4 + 1
                 SpiegelArray = {Spiegel_7auf3(myspielnr), ",", Spiegel_7auf3(myspielnr + 1), ",", Spiegel_7auf3(myspielnr + 2), ",", Spiegel_7auf3(myspielnr - 1), ",", Spiegel_7auf3(0)}
 
+            Case "8auf3"
+                myspielnr = (CInt(Spielnr) - 1) * 21 + (CInt(BahnNr) - 1) * 7 + 1
+                SpiegelArray = {Spiegel_8auf3(myspielnr), ",", Spiegel_8auf3(myspielnr + 1), ",", Spiegel_8auf3(myspielnr + 2), ",", Spiegel_8auf3(myspielnr + 3), ",", Spiegel_8auf3(0)}
+
             Case "8auf4"
                 myspielnr = (CInt(Spielnr) - 1) * 16 + (CInt(BahnNr) - 1) * 4 + 1
                 SpiegelArray = {Spiegel_8auf4(myspielnr), ",", Spiegel_8auf4(myspielnr + 1), ",", Spiegel_8auf4(myspielnr + 2), ",", Spiegel_8auf4(myspielnr - 1), ",", Spiegel_8auf4(0)}
@@ -451,6 +457,10 @@ Public Class FrmBewertungBearbeiten
             Case "14auf7"
                 myspielnr = (CInt(Spielnr) - 1) * 28 + (CInt(BahnNr) - 1) * 4 + 1
                 SpiegelArray = {Spiegel_14auf7(myspielnr), ",", Spiegel_14auf7(myspielnr + 1), ",", Spiegel_14auf7(myspielnr + 2), ",", Spiegel_14auf7(myspielnr - 1), ",", Spiegel_14auf7(0)}
+
+            Case "15auf7"
+                myspielnr = (CInt(Spielnr) - 1) * 28 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_15auf7(myspielnr), ",", Spiegel_15auf7(myspielnr + 1), ",", Spiegel_15auf7(myspielnr + 2), ",", Spiegel_15auf7(myspielnr - 1), ",", Spiegel_15auf7(0)}
 
             ' An unsupported plan writes a hint and returns Nothing. NeueBewertungen checks for
             ' Nothing; in Neubewerten the missing string leads into its Catch.
