@@ -315,7 +315,7 @@ Public Class FrmBewertung
         Dim Dlg As New OpenFileDialog With {.FileName = BW_FileName, .CheckFileExists = True, .CheckPathExists = True, .DefaultExt = "*.bwxml"}
         Dim FN As String             'aktueller Dateiname (Kürzel)
 
-        If FrmMain.Tag.ToString IsNot ".." Then        'beim ladeen keine Datei geladen, dialog offen lassen 
+        If FrmMain.Tag.ToString <> "" Then        'beim ladeen keine Datei geladen, dialog offen lassen 
             Dlg.FileName = FrmMain.Tag.ToString & ".bwxml"
             Dlg.Filter = "XML-Dateien (" & FrmMain.Tag.ToString & "*.bwxml)|" & FrmMain.Tag.ToString & "*.bwxml|Alle Dateien (*.*)|*.*"
         Else
@@ -326,7 +326,7 @@ Public Class FrmBewertung
             locBW_Gesamt = Bewertung_Gesamt.XmlDeserialize(Dlg.FileName)
             BewertungsElementeDarstellen()
             FrmMain.TsmAuswerten.Enabled = True
-            FN = DateiKuerzel + ".bwxml"
+            FN = BW_FileName
             locBW_Gesamt.XMLSerialize(FN)
             Dlg = Nothing
         End If
@@ -397,7 +397,7 @@ Public Class FrmBewertung
 
     ''' <summary>
     ''' Asks for one new record after another until the edit form returns game number 0. Each other
-    ''' record is added and shown at once.
+    ''' record is added and shown at once, unless its game and lane are already scored.
     ''' </summary>
     Private Sub TsmNeue_Click(sender As Object, e As EventArgs) Handles tsmNeue.Click
         Dim BW As BW_Daten
@@ -412,6 +412,8 @@ Public Class FrmBewertung
                 locBW_Gesamt.XMLSerialize(BW_FileName)
                 TtsslDataChanged.Visible = False
                 Exit Do
+            ElseIf SucheSpielundBahn(BW.SpielNr, BW.BahnNr) Then
+                MsgBox("Bewertung besteht bereits.", MsgBoxStyle.Exclamation, "Abbruch, und bei Bedarf Datensatz BEARBEITEN wählen.")
             Else
                 locBW_Gesamt.Add(BW)
                 BewertungsElementeDarstellen()

@@ -124,6 +124,10 @@ Public Class FrmMain
                 If DataChanged Then
                     TurnierSpeichernMain()
                 End If
+                ' The score set starts empty for a tournament without a score file yet.
+                BW_FileName = Data_file_path + DateiKuerzel + ".bwxml"
+                locBW_Gesamt = New Bewertung_Gesamt
+
                 Me.Text = DateiKuerzel
                 Starter_FileName = Data_file_path + DateiKuerzel + ".stxml"
                 If My.Computer.FileSystem.FileExists(Starter_FileName) Then
@@ -142,7 +146,6 @@ Public Class FrmMain
                     TsmKehrkartenDrucken.Enabled = True
                     TsmBahnkartenDrucken.Enabled = True
 
-                    BW_FileName = Data_file_path + DateiKuerzel + ".bwxml"
                     ' An existing score file turns the scoring item back on even when the starter
                     ' list is incomplete; TsmBewertung_Click checks the starter count again for
                     ' that case.
@@ -198,12 +201,12 @@ Public Class FrmMain
                 PubTurnier.XMLSerialize(sft)
 
             End With
-            ' After saving, scoring and evaluation are switched off and the loaded starter and
-            ' score sets are released.
+            ' After saving, scoring and evaluation are switched off, the loaded starter set is
+            ' released and the score set emptied.
             TsmBewertung.Enabled = False
             TsmAuswerten.Enabled = False
             locStarter_Gesamt = Nothing
-            locBW_Gesamt = Nothing
+            locBW_Gesamt = New Bewertung_Gesamt
             DataChanged = True
         Catch ex As Exception
             Beep()

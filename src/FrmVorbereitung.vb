@@ -247,7 +247,7 @@ Public Class FrmVorbereitung
             ' ----- must be inactive until a tourn. file is selected or saved -----
             FrmMain.TsmAuswerten.Enabled = False
             locStarter_Gesamt = Nothing   ' may be differnt Starter and/or Ergebnis
-            locBW_Gesamt = Nothing        ' if another turnier is loaded
+            locBW_Gesamt = New Bewertung_Gesamt ' if another turnier is loaded
             DataChanged = True
 
         Catch ex As Exception

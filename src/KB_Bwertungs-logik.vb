@@ -319,7 +319,7 @@ Public Class Bewertung_Gesamt
                     Return x.StockPunkteRechts.CompareTo(y.StockPunkteRechts)
                 Case BW_SortierenNach.StartNrRechts
                     Return x.StartNrRechts.CompareTo(y.StartNrRechts)
-                Case BW_SortierenNach.Differenz
+                Case BW_SortierenNach.Differenz, BW_SortierenNach.Quote
                     Return x.StockDifferenz.CompareTo(y.StockDifferenz)
                 Case Else
                     Return x.StartNrLinks.CompareTo(y.StartNrLinks)
