@@ -25,9 +25,9 @@ Public Class FrmDruckeStartlisteNeu
     ''' </summary>
     Public Function DialogDarstellen(ByVal Inhalt As ClassStartL) As DialogResult
         MyInhalt = Inhalt
-        ' The left logo is always loaded, but the right logo is loaded only when its file exists,
-        ' so LogoR may stay Nothing and PrintPage then skips it.
-        MyInhalt.Logo = Drawing.Image.FromFile(Data_file_path & LogoFileName)
+        ' Each logo is loaded only from its file, so Logo or LogoR may stay Nothing and PrintPage
+        ' then skips it.
+        MyInhalt.Logo = GetLogoImage(Data_file_path & LogoFileName)
         If System.IO.File.Exists(Data_file_path & LogoRFileName) Then
             MyInhalt.LogoR = Drawing.Image.FromFile(Data_file_path & LogoRFileName)
         End If
@@ -180,7 +180,7 @@ Public Class FrmDruckeStartlisteNeu
                 .Ueberschrift2 = Ueberschrift2
                 .Kommentar1 = "Erstellt: " & Now()
                 .Kommentar2 = "Copyright: Max Mustermann"
-                .Logo = Drawing.Image.FromFile(Data_file_path & "TSV-Logo120.jpg")
+                .Logo = GetLogoImage(Data_file_path & LogoFileName)
                 For zeile As Integer = 1 To locStarterListe_Gesamt.Count
 
                     .Liste = zeile.ToString & "     " & GetVerein4StartNr(zeile) & vbNewLine

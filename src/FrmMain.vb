@@ -227,14 +227,14 @@ Public Class FrmMain
 
             Dim anzahl As Integer = AnzahlMannschaften
             Dim x As Integer
-            ' Each receipt page covers three start numbers: with 10 teams x runs 1, 4, 7, 10, and
-            ' the last page covers 10 to 12 even though 11 and 12 do not exist. The page number
+            ' Each receipt page covers up to three start numbers: with 10 teams x runs 1, 4, 7, 10,
+            ' and the last page covers 10 alone. The page number
             ' comes from CInt(x / 3) + 1, giving 1, 2, 3, 4 here. With zero teams nothing is
             ' printed.
             For x = 1 To anzahl Step 3
                 inhalt.Print_von_StartNr = x
 
-                inhalt.Print_bis_StartNr = x + 2
+                inhalt.Print_bis_StartNr = Math.Min(x + 2, anzahl)
                 inhalt.Print_Seite = CInt(x / 3) + 1
                 ' A new dialog is built for each page, and Cancel stops the remaining pages.
                 Dim qdialog As New FrmQuittungen
@@ -272,10 +272,10 @@ Public Class FrmMain
                 inhalt.PrintKKProSeite = 4
 
             End If
-            ' The page count is rounded up: 7 games at 3 per page give 7 \ 3 = 2 pages plus one
-            ' for the remainder, starting at numbers 1, 4 and 7.
-            inhalt.PrintDINA4_Seiten = inhalt.PrintAnzahlSpiele \ inhalt.PrintKKProSeite
-            If inhalt.PrintAnzahlSpiele Mod inhalt.PrintKKProSeite > 0 Then
+            ' One card per team, the page count rounded up: 7 teams at 3 per page give 7 \ 3 = 2
+            ' pages plus one for the remainder, starting at numbers 1, 4 and 7.
+            inhalt.PrintDINA4_Seiten = AnzahlMannschaften \ inhalt.PrintKKProSeite
+            If AnzahlMannschaften Mod inhalt.PrintKKProSeite > 0 Then
                 inhalt.PrintDINA4_Seiten = inhalt.PrintDINA4_Seiten + 1
             End If
 

@@ -191,20 +191,17 @@ Public Class FrmQuittungen
             For i As Single = myRand_X To myBreite - myRand_X Step myGridSize.Width / 2
                 g.FillRectangle(MyBrush, i, myRand_Y + y2 * (15), x2, myGridLineWidth)
             Next
-            ' After every third receipt (start numbers 3, 6, 9, ...) a page number is printed,
-            ' shown as Print_Seite + 1.
-            If (k + 1) Mod 3 = 0 Then g.DrawString("Seite " & (Me.MyInhalt.Print_Seite + 1), myfont09, Brushes.Black, myRand_X + x2 * 30, myRand_Y + CInt(y2 * 14.5))
+            ' After every third receipt (start numbers 3, 6, 9, ...) the page number is printed.
+            If (k + 1) Mod 3 = 0 Then g.DrawString("Seite " & Me.MyInhalt.Print_Seite, myfont09, Brushes.Black, myRand_X + x2 * 30, myRand_Y + CInt(y2 * 14.5))
 
             ' Moves the top edge down for the next receipt; at the example size three receipts
             ' span 3 * 346 = 1038 pixels.
             myRand_Y += yIncr
         Next
 
-        ' The current page label shows Print_Seite without adding 1. The total is the team count
-        ' divided by 3 and rounded by CInt, so 10 teams give 3.33, shown as 3, and 8 give 2.67,
-        ' also shown as 3.
+        ' The total is the team count divided by 3 and rounded up, so 10 teams give 4 pages.
         lBl_aktSeite.Text = (Me.MyInhalt.Print_Seite).ToString
-        lbl_Seitenzahl.Text = CInt(AnzahlMannschaften / 3).ToString
+        lbl_Seitenzahl.Text = ((AnzahlMannschaften + 2) \ 3).ToString
 
     End Sub
     ''' <summary>

@@ -394,7 +394,7 @@ Module Globales
     Public PrintArray_7auf3b() As Integer = {1, 2, 3, 1, 2, 3, 0}
 
     Public PrintArray_8auf4a() As Integer = {1, 2, 3, 4, 5, 6, 7, 0}
-    Public PrintArray_8auf4b() As Integer = {1, 2, 3, 4, 5, 6, 7, 0}
+    Public PrintArray_8auf4b() As Integer = {1, 1, 1, 1, 1, 1, 1, 0}
 
     Public PrintArray_9auf4a() As Integer = {1, 2, 3, 4, 5, 6, 7, 8, 9, 0}
     Public PrintArray_9auf4b() As Integer = {1, 1, 1, 1, 1, 1, 1, 1, 1, 0}
@@ -402,8 +402,8 @@ Module Globales
     Public PrintArray_10auf4a() As Integer = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 0}
     Public PrintArray_10auf4b() As Integer = {1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0}
 
-    Public PrintArray_10auf5a() As Integer = {1, 1, 2, 3, 4, 5, 5, 6, 7, 8, 9}
-    Public PrintArray_10auf5b() As Integer = {1, 5, 4, 3, 2, 1, 5, 4, 3, 2, 1}
+    Public PrintArray_10auf5a() As Integer = {1, 1, 2, 3, 4, 5, 5, 6, 7, 8, 9, 9}
+    Public PrintArray_10auf5b() As Integer = {1, 5, 4, 3, 2, 1, 5, 4, 3, 2, 1, 5}
 
     Public PrintArray_11auf5a() As Integer = {1, 1, 2, 3, 4, 5, 5, 6, 7, 8, 9, 9, 10, 11, 0}
     Public PrintArray_11auf5b() As Integer = {1, 5, 4, 3, 2, 1, 5, 4, 3, 2, 1, 5, 4, 3, 0}
@@ -412,13 +412,13 @@ Module Globales
     Public PrintArray_12auf6b() As Integer = {1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 0}
 
     Public PrintArray_13auf6a() As Integer = {1, 1, 2, 3, 3, 4, 5, 5, 6, 7, 7, 8, 9, 9, 10, 11, 11, 12, 13, 13, 0}
-    Public PrintArray_13auf6b() As Integer = {1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 0}
+    Public PrintArray_13auf6b() As Integer = {1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 3, 1, 5, 0}
 
     Public PrintArray_14auf7a() As Integer = {1, 1, 2, 2, 3, 3, 4, 5, 5, 6, 6, 7, 7, 8, 9, 9, 10, 10, 11, 11, 12, 13, 13, 0}
     Public PrintArray_14auf7b() As Integer = {1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 4, 1, 5, 0}
 
-    Public PrintArray_15auf7a() As Integer = {1, 1, 2, 2, 3, 3, 4, 5, 5, 6, 6, 7, 7, 8, 9, 9, 10, 10, 11, 11, 12, 13, 13, 14, 14, 15, 0}
-    Public PrintArray_15auf7b() As Integer = {1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 0}
+    Public PrintArray_15auf7a() As Integer = {1, 1, 2, 2, 3, 3, 4, 5, 5, 6, 6, 7, 7, 8, 9, 9, 10, 10, 11, 11, 12, 13, 13, 14, 14, 15, 15, 0}
+    Public PrintArray_15auf7b() As Integer = {1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 4, 1, 5, 2, 6, 3, 7, 0}
 
     ''' <summary>
     ''' Returns the file name of a path without its folder and without anything from the
