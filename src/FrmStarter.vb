@@ -22,9 +22,8 @@ Public Class FrmStarter
                                    MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                 Me.Close()
             Else
-                ' This path is built from Starter_FileName, while the exit menu and the save
-                ' dialog use DateiKuerzel with ".stxml".
-                Dim Dateiname As String = Data_file_path & "\" & Starter_FileName
+                ' Starter_FileName already holds the folder (FrmMain sets it).
+                Dim Dateiname As String = Starter_FileName
                 locStarter_Gesamt.XMLSerialize(Dateiname)
             End If
         End If
