@@ -138,7 +138,7 @@ Public Class FrmQuittungen
 
             'Beschriftung
             '   Überschrift
-            If Veranstalter.Length > 15 Then
+            If Len(Veranstalter) > 15 Then
                 ' Organizer names longer than 15 characters drop from 20 to 14 point.
                 g.DrawString(Veranstalter, myfont14, Brushes.Black, CInt(myRand_X + x2 * (1)), CInt(myRand_Y + y2 * (0.5)))
             Else

@@ -305,8 +305,8 @@ Public Class FrmVorbereitung
     '############# Anzeige Daten in den Masken. #################################
     Private Sub DatenInMaske(ByVal locTurnier As TurnierDaten)
         ' Writes each text both into its box and into the matching module-level global. The
-        ' globals then match the file even for boxes that have no TextChanged handler, such as the
-        ' second heading, the scoring office and the fee.
+        ' globals then match the file even for the fee, whose box sets its global only on
+        ' LostFocus.
         With locTurnier
             txtUeber1.Text = .MyUeberschrift1     'Vorbesetzungen
             txtUeber2.Text = .MyUeberschrift2
@@ -404,11 +404,12 @@ Public Class FrmVorbereitung
         ListBahnen.BackColor = Color.White
     End Sub
     ''' <summary>
-    ''' Editing the organiser removes the mandatory tint and flags a change. The heading and
-    ''' officials handlers below only copy their text into the globals.
+    ''' Editing the organiser removes the mandatory tint, flags a change and copies the text into its
+    ''' global. The heading and officials handlers below only copy their text into the globals.
     ''' </summary>
     Private Sub TxtVeranstalter_TextChanged(sender As Object, e As EventArgs) Handles TxtVeranstalter.TextChanged
         TxtVeranstalter.BackColor = Color.White
+        Veranstalter = TxtVeranstalter.Text
         DataChanged = True
     End Sub
     ''' <summary>
@@ -417,6 +418,9 @@ Public Class FrmVorbereitung
     Private Sub TxtUeber1_TextChanged(sender As Object, e As EventArgs) Handles txtUeber1.TextChanged
         txtUeber1.BackColor = Color.White
         Ueberschrift1 = txtUeber1.Text
+    End Sub
+    Private Sub TxtUeber2_TextChanged(sender As Object, e As EventArgs) Handles txtUeber2.TextChanged
+        Ueberschrift2 = txtUeber2.Text
     End Sub
     Private Sub TxtUeber3_TextChanged(sender As Object, e As EventArgs) Handles txtUeber3.TextChanged
         Ueberschrift3 = txtUeber3.Text
@@ -429,6 +433,9 @@ Public Class FrmVorbereitung
     End Sub
     Private Sub TxtSchieri_TextChanged(sender As Object, e As EventArgs) Handles TxtSchieri.TextChanged
         Schieri = TxtSchieri.Text
+    End Sub
+    Private Sub TxtRechenbuero_TextChanged(sender As Object, e As EventArgs) Handles TxtRechenbuero.TextChanged
+        Rechenbuero = TxtRechenbuero.Text
     End Sub
     ''' <summary>
     ''' Despite its name it runs on LostFocus. Dots become commas before CDbl, so under a
