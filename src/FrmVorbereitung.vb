@@ -337,6 +337,7 @@ Public Class FrmVorbereitung
             Spielplan = LblMannschaften.Text & "auf" & LblBahnen.Text
             ' Only the file-name part of the stored logo name is used, and it is always looked up
             ' in Data_file_path, so the logo must sit in the same folder as the tournament file.
+            ' A file without a logo clears the one of the tournament shown before.
             If .MyLogoFileName <> Nothing Then
                 Try
                     LogoFileName = GetFilename(.MyLogoFileName) ' need filename without Dir
@@ -363,6 +364,10 @@ Public Class FrmVorbereitung
                     ImageLogo = Nothing
                     PictureBoxLogo.Image = Nothing
                 End Try
+            Else
+                LogoFileName = Nothing
+                ImageLogo = Nothing
+                PictureBoxLogo.Image = Nothing
             End If
 
             If .MyLogoRFileName <> Nothing Then
@@ -384,6 +389,10 @@ Public Class FrmVorbereitung
                     ImageLogoR = Nothing
                     PictureBoxLogoR.Image = Nothing
                 End Try
+            Else
+                LogoRFileName = Nothing
+                ImageLogoR = Nothing
+                PictureBoxLogoR.Image = Nothing
             End If
         End With
 
