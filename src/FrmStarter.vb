@@ -330,9 +330,9 @@ Public Class FrmStarter
 
 
             If locStarter_Gesamt IsNot Nothing Then
-                ' With 8 teams configured, the dialog still opens at a count of 8; the limit
-                ' message appears once the count is 9.
-                If locStarter_Gesamt.Count < Globales.AnzahlMannschaften + 1 Then
+                ' With 8 teams configured, the dialog opens up to a count of 7; the limit
+                ' message appears once the count is 8.
+                If locStarter_Gesamt.Count < Globales.AnzahlMannschaften Then
                     TsmBearbeiten.Enabled = False
                     NeueerStarter = frmStarterbearbeiten.NeuerStarter()
                     ' A start number of 100 from the dialog ends the loop without adding anything.
@@ -341,7 +341,6 @@ Public Class FrmStarter
                     End If
                 Else
                     TsmBearbeiten.Enabled = True
-                    NeueerStarter.StartNr = 0
                     TsmNeuerStarter.Enabled = False
                     MessageBox.Show("Die max. Anzahl für den gewählten Spiegel ist bereits erreicht",
                                     "Hinweis! ",
