@@ -22,13 +22,7 @@ Public Class DruckTests
     ' Shows the dialog as FrmMain does, renders the page of its preview and closes it; no message
     ' box may come up meanwhile.
     Private Shared Function Vorschau(Dialog As Form, Steuerung As PrintPreviewControl, Zeigen As Func(Of DialogResult)) As Bitmap
-        Dim Seite As Bitmap = Nothing, Fehler As Exception = Nothing, Meldungen As New List(Of String)
-        Dim Uhr As New Timer With {.Interval = 1000}
-        AddHandler Uhr.Tick, Sub()
-                                 For Each Meldung As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) F.GetType().Name = "MessageBoxForm").ToArray()
-                                     Meldungen.Add(Meldung.Text) : Meldung.Close()
-                                 Next
-                             End Sub
+        Dim Seite As Bitmap = Nothing, Fehler As Exception = Nothing
         AddHandler Dialog.Shown, Sub()
                                      Dim Seiten As New PreviewPrintController
                                      Steuerung.Document.PrintController = Seiten
@@ -40,9 +34,7 @@ Public Class DruckTests
                                      End Try
                                      Dialog.DialogResult = DialogResult.Cancel
                                  End Sub
-        Uhr.Start()
-        Zeigen()
-        Uhr.Stop()
+        Dim Meldungen = Geschlossen(Sub() Zeigen(), Dialog)
         If Fehler IsNot Nothing Then Throw Fehler
         Assert.That(Meldungen, [Is].Empty)
         Return Seite

@@ -31,6 +31,36 @@ Public Class TurnierStarterTests
         Assert.That(Starter.TeilnehmerChecken("2", "EC Adler"), [Is].True)
     End Sub
 
+    ' FrmVorbereitung shows a tournament without logos after one with logos: none of them stays.
+    <Test>
+    Public Sub TurnierOhneLogosBehaeltKeinesDesVorigen()
+        LogoFileName = "links.jpg" : ImageLogo = New Bitmap(2, 3)
+        LogoRFileName = "rechts.jpg" : ImageLogoR = New Bitmap(2, 2)
+        PubTurnier = New TurnierDaten With {.MyDateiKuerzel = "ohne", .MyAnzahlMannschaften = 4, .MyAnzahlBahnen = 2}
+        Using Maske As New FrmVorbereitung
+            Maske.PictureBoxLogo.Image = ImageLogo : Maske.PictureBoxLogoR.Image = ImageLogoR
+            Maske.Show()
+            Assert.That({LogoFileName, LogoRFileName}, [Is].EqualTo({Nothing, Nothing}))
+            Assert.That({ImageLogo, ImageLogoR, Maske.PictureBoxLogo.Image, Maske.PictureBoxLogoR.Image}, [Is].All.Null)
+        End Using
+        PubTurnier = New TurnierDaten
+    End Sub
+
+    ' FrmStarter's "Neuer Starter" on a full list of a 4-team tournament gives the limit message
+    ' instead of an entry dialog, and every team keeps its start number.
+    <Test>
+    Public Sub VolleStarterlisteNimmtKeineWeitereMannschaft()
+        AnzahlMannschaften = 4 : locStarter_Gesamt = New StarterGesamt
+        For Nr As Integer = 1 To 4
+            locStarter_Gesamt.Add(New StarterDaten(Nr, "Verein " & Nr, "", "", "", "", ""))
+        Next
+        Using Liste As New FrmStarter
+            Liste.Show()
+            Assert.That(Geschlossen(Sub() Liste.TsmNeuerStarter.PerformClick()), [Is].EqualTo({"Hinweis! "}))
+        End Using
+        Assert.That(locStarter_Gesamt.ConvertAll(Function(S) S.StartNr), [Is].EqualTo({1, 2, 3, 4}))
+    End Sub
+
     <Test>
     Public Sub DateinameOhneOrdnerUndEndung()
         Dim Pfad As String = IO.Path.Combine(IO.Path.GetTempPath(), "Herbst.Cup.turxml")
