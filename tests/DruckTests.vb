@@ -19,8 +19,8 @@ Public Class DruckTests
         Next
     End Sub
 
-    ' Shows the dialog as FrmMain does, renders the page of its preview and closes it; no message
-    ' box may come up meanwhile.
+    ' Shows the dialog as FrmMain does, renders the page of its preview and closes it; no other
+    ' window (message box, status dialog) may come up meanwhile.
     Private Shared Function Vorschau(Dialog As Form, Steuerung As PrintPreviewControl, Zeigen As Func(Of DialogResult)) As Bitmap
         Dim Seite As Bitmap = Nothing, Fehler As Exception = Nothing
         AddHandler Dialog.Shown, Sub()
