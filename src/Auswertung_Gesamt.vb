@@ -65,17 +65,19 @@ Public Class Auswertung_Gesamt
         Try
             Select Case MyAWSortierenNach
                 Case AW_SortierenNach.SpielpunkteA
+                    ' More game points first; equal game points put the higher stock points first.
                     If x.SpielpunkteA = y.SpielpunkteA Then
-                        Return y.SpielpunkteA.CompareTo(x.SpielpunkteA)
+                        Return y.StockpunkteA.CompareTo(x.StockpunkteA)
                     Else
-                        Return x.StockpunkteA.CompareTo(y.StockpunkteA)
+                        Return y.SpielpunkteA.CompareTo(x.SpielpunkteA)
                     End If
 
                 Case AW_SortierenNach.StockDifferenz
-                    If x.StockpunkteA = y.StockpunkteB Then
-                        Return y.StockDifferenz.CompareTo(x.StockDifferenz)
+                    ' Larger stock difference first; an equal difference puts more game points first.
+                    If x.StockDifferenz = y.StockDifferenz Then
+                        Return y.SpielpunkteA.CompareTo(x.SpielpunkteA)
                     Else
-                        Return x.SpielpunkteA.CompareTo(y.SpielpunkteA)
+                        Return y.StockDifferenz.CompareTo(x.StockDifferenz)
                     End If
 
                 Case AW_SortierenNach.StartNr

@@ -4,7 +4,7 @@
 Public Class AuswertungTests
 
     Private Shared Function Team(StartNr As Integer, Spiel As Integer, StockA As Integer, StockB As Integer) As Auswertungs_Daten
-        Return New Auswertungs_Daten With {.StartNr = StartNr.ToString, .SpielpunkteA = Spiel, .StockpunkteA = StockA, .StockpunkteB = StockB}
+        Return New Auswertungs_Daten With {.StartNr = StartNr.ToString, .SpielpunkteA = Spiel, .StockpunkteA = StockA, .StockpunkteB = StockB, .StockDifferenz = StockA - StockB}
     End Function
 
     Private Shared Function Reihenfolge(Liste As Auswertung_Gesamt) As String
@@ -46,6 +46,17 @@ Public Class AuswertungTests
         ' a pair that never met keeps its order
         locBW_Gesamt = New Bewertung_Gesamt
         Assert.That(Reihenfolge(New Auswertung_Gesamt From {Team(1, 4, 30, 20), Team(2, 4, 30, 20)}), [Is].EqualTo("1,2"))
+    End Sub
+
+    ' Sortieren ranks by game points, ties by stock points, and by stock difference, ties by game
+    ' points, each the larger first.
+    <Test>
+    Public Sub SortierenNachSpielpunktenUndStockdifferenz()
+        Dim Liste As New Auswertung_Gesamt From {Team(1, 2, 10, 0), Team(2, 4, 20, 30), Team(3, 4, 30, 25)}
+        Liste.Sortieren(AW_SortierenNach.SpielpunkteA)
+        Assert.That(Liste.Select(Function(t) t.StartNr & "/" & t.Platz), [Is].EqualTo({"3/1", "2/2", "1/3"}))
+        Liste.Sortieren(AW_SortierenNach.StockDifferenz)
+        Assert.That(Liste.Select(Function(t) t.StartNr), [Is].EqualTo({"1", "3", "2"}))
     End Sub
 
     <Test>
