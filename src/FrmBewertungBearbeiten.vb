@@ -144,12 +144,19 @@ Public Class FrmBewertungBearbeiten
                 ' net values saved from TxtStBer. The penalty boxes are left as they are.
                 Call DatenInMaske(locBW_select)
                 ' Copying into the computed boxes lets CalcSpielPunkte rebuild the game points
-                ' without a Leave event. Unless the game-penalty boxes hold values, this yields 2,
-                ' 1 or 0; for example, stored 12 to 9 gives 2 and 0.
+                ' without a Leave event. Game penalties are not stored, so what the rebuilt points
+                ' exceed the stored ones by goes into the penalty boxes, and the second pass gives
+                ' the stored points again; for example, stored 12 to 9 with -1 and 0 gives 3 and 0.
                 TxtStBerRechts.Text = TxtStockPunkteRechts.Text
                 TxtStBerLinks.Text = TxtStockPunkteLinks.Text
                 TxtStBerRechts.Text = TxtStockPunkteRechts.Text
                 Call CalcSpielPunkte()
+                TxtSpielstrafenLinks.Text = (CInt(TxtSpielPunkteLinks.Text) - locBW_select.SpielPunkteLinks).ToString
+                TxtSpielstrafenRechts.Text = (CInt(TxtSpielPunkteRechts.Text) - locBW_select.SpielPunkteRechts).ToString
+                Call CalcSpielPunkte()
+                ' Neubewerten has turned saving off for this already scored game; here it is the
+                ' record being corrected.
+                btnOK.Enabled = True
                 ' Club names are looked up from the start-number labels that DatenInMaske has just
                 ' filled.
                 LblVereinsNameLinks.Text = Globales.GetVerein4StarterNr(LblStartNrLinks.Text)
@@ -498,7 +505,7 @@ Public Class FrmBewertungBearbeiten
     End Sub
 
     Private Sub Hinweis_berechnete_Felder(sender As Object, e As EventArgs) Handles TxtSpielPunkteLinks.MouseHover, LblSpielPunkteLinks.MouseHover, LblStockPunkteBerechnetLLinks.MouseHover,
-TxtStBerLinks.MouseLeave, TxtStBerRechts.MouseHover, LblStockPunkteBerechnetRechts.MouseHover, TxtSpielPunkteRechts.MouseHover, LblSpielPunkteRechts.MouseHover
+TxtStBerLinks.MouseHover, TxtStBerRechts.MouseHover, LblStockPunkteBerechnetRechts.MouseHover, TxtSpielPunkteRechts.MouseHover, LblSpielPunkteRechts.MouseHover
         TxtHinweise.Text = "Aus den Eingaben werden diese Felder berechnet, die in die Gesamtrechnung eingehen."
         TxtHinweise.Visible = True
     End Sub
@@ -634,9 +641,13 @@ TxtStBerLinks.MouseLeave, TxtStBerRechts.MouseHover, LblStockPunkteBerechnetRech
 
         TxtStBerRechts.Text = TxtStockPunkteRechts.Text
 
-        If TxtStrafPunkteRechts.Text <> Nothing And TxtStockPunkteRechts.Text <> Nothing Then
-            TxtStBerRechts.Text = (CInt(TxtStockPunkteRechts.Text) - CInt(TxtStrafPunkteRechts.Text)).ToString
-        End If
+        Try
+            If TxtStrafPunkteRechts.Text <> Nothing And TxtStockPunkteRechts.Text <> Nothing Then
+                TxtStBerRechts.Text = (CInt(TxtStockPunkteRechts.Text) - CInt(TxtStrafPunkteRechts.Text)).ToString
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "nur Ziffern erlaubt!")
+        End Try
         Call CalcSpielPunkte()
     End Sub
 
@@ -644,11 +655,10 @@ TxtStBerLinks.MouseLeave, TxtStBerRechts.MouseHover, LblStockPunkteBerechnetRech
     ''' Awards game points from the net stock points: the higher side gets 2, a tie gives 1 each,
     ''' and the lower side gets 0. Game penalties are then subtracted and may make a result
     ''' negative; for example, 12 to 9 with 3 game penalties on the left gives -1 and 0. While
-    ''' either net box is empty nothing changes, including the state of the save button.
+    ''' either net box is empty nothing changes. The save button is left as Neubewerten set it.
     ''' </summary>
     Private Sub CalcSpielPunkte()
         If TxtStBerRechts.Text > Nothing And TxtStBerLinks.Text > Nothing Then
-            btnOK.Enabled = True
             ' The three comparisons exclude each other, so exactly one of them sets both boxes.
             If Val(TxtStBerRechts.Text) > Val(TxtStBerLinks.Text) Then
                 TxtSpielPunkteLinks.Text = "0"
@@ -663,14 +673,18 @@ TxtStBerLinks.MouseLeave, TxtStBerRechts.MouseHover, LblStockPunkteBerechnetRech
                 TxtSpielPunkteRechts.Text = "0"
             End If
             ' Strafpunkte abziehen
-            If TxtSpielstrafenRechts.Text <> "" Then
-                ' The penalty box accepts up to two characters, and its text goes straight into
-                ' CInt.
-                TxtSpielPunkteRechts.Text = (CInt(TxtSpielPunkteRechts.Text) - CInt(TxtSpielstrafenRechts.Text)).ToString
-            End If
-            If TxtSpielstrafenLinks.Text <> "" Then
-                TxtSpielPunkteLinks.Text = (CInt(TxtSpielPunkteLinks.Text) - CInt(TxtSpielstrafenLinks.Text)).ToString
-            End If
+            Try
+                If TxtSpielstrafenRechts.Text <> "" Then
+                    ' The penalty box accepts up to two characters, and text that is no number
+                    ' makes CInt throw.
+                    TxtSpielPunkteRechts.Text = (CInt(TxtSpielPunkteRechts.Text) - CInt(TxtSpielstrafenRechts.Text)).ToString
+                End If
+                If TxtSpielstrafenLinks.Text <> "" Then
+                    TxtSpielPunkteLinks.Text = (CInt(TxtSpielPunkteLinks.Text) - CInt(TxtSpielstrafenLinks.Text)).ToString
+                End If
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.OkOnly, "nur Ziffern erlaubt!")
+            End Try
 
         End If
     End Sub

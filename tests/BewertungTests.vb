@@ -15,22 +15,36 @@ Public Class BewertungTests
         locBW_Gesamt = New Bewertung_Gesamt
     End Sub
 
-    ' Opens the edit form for the record and presses its OK button once the dialog is shown.
-    Private Function Bearbeitet(Bewertung As BW_Daten, Optional Pruefen As Action(Of FrmBewertungBearbeiten) = Nothing) As BW_Daten
+    ' Opens the edit form for the record and presses its OK button once the dialog is shown; the
+    ' titles of the messages it shows meanwhile go into Meldungen.
+    Private Function Bearbeitet(Bewertung As BW_Daten, Optional Pruefen As Action(Of FrmBewertungBearbeiten) = Nothing, Optional Meldungen As List(Of String) = Nothing) As BW_Daten
         Dim Maske As New FrmBewertungBearbeiten
         AddHandler Maske.Shown, Sub()
                                     If Pruefen IsNot Nothing Then Pruefen(Maske)
                                     Maske.btnOK.PerformClick()
                                 End Sub
-        Return Maske.Bearbeiten(Bewertung)
+        Dim Ergebnis As BW_Daten = Nothing
+        Dim Titel = Geschlossen(Sub() Ergebnis = Maske.Bearbeiten(Bewertung), Maske)
+        If Meldungen IsNot Nothing Then Meldungen.AddRange(Titel)
+        Return Ergebnis
+    End Function
+
+    ' Types the stock points of both sides into the edit form and leaves the boxes.
+    Private Shared Function Stockpunkte(Links As String, Rechts As String) As Action(Of FrmBewertungBearbeiten)
+        Return Sub(Maske)
+                   Maske.TxtStockPunkteLinks.Text = Links
+                   Verlassen(Maske, Maske.TxtStockPunkteLinks)
+                   Maske.TxtStockPunkteRechts.Text = Rechts
+                   Verlassen(Maske, Maske.TxtStockPunkteRechts)
+               End Sub
     End Function
 
     <Test>
     Public Sub SiegRemisNiederlageWerdenGespeichertUndGeladen()
         TurnierVorbereiten("4auf2")
-        Dim Sieg = Bearbeitet(New BW_Daten(1, 1, 1, 4, 0, 0, 12, 9, 0))
-        Dim Remis = Bearbeitet(New BW_Daten(1, 2, 3, 2, 0, 0, 10, 10, 0))
-        Dim Niederlage = Bearbeitet(New BW_Daten(2, 1, 4, 3, 0, 0, 5, 12, 0))
+        Dim Sieg = Bearbeitet(New BW_Daten(1, 1, 1, 4, 1, 1, 0, 0, 0), Stockpunkte("12", "9"))
+        Dim Remis = Bearbeitet(New BW_Daten(1, 2, 3, 2, 2, 0, 9, 1, 0), Stockpunkte("10", "10"))
+        Dim Niederlage = Bearbeitet(New BW_Daten(2, 1, 4, 3, 1, 1, 0, 0, 0), Stockpunkte("5", "12"))
         Assert.That({Sieg.SpielPunkteLinks, Sieg.SpielPunkteRechts}, [Is].EqualTo({2, 0}))
         Assert.That({Remis.SpielPunkteLinks, Remis.SpielPunkteRechts}, [Is].EqualTo({1, 1}))
         Assert.That({Niederlage.SpielPunkteLinks, Niederlage.SpielPunkteRechts}, [Is].EqualTo({0, 2}))
@@ -44,6 +58,62 @@ Public Class BewertungTests
         Assert.That(Geladen(2).StartNrLinks, [Is].EqualTo(4))
         Assert.That(Geladen(2).StockPunkteRechts, [Is].EqualTo(12))
         Assert.That(Geladen(2).SpielPunkteRechts, [Is].EqualTo(2))
+    End Sub
+
+    ' Leaving a box moves the focus to the game box, as a click elsewhere does.
+    Private Shared Sub Verlassen(Maske As FrmBewertungBearbeiten, Box As Control)
+        Maske.ActiveControl = Box
+        Maske.ActiveControl = Maske.cmBSpielnr
+    End Sub
+
+    ' A stored result whose game points carry a game penalty keeps them when it is confirmed.
+    <Test>
+    Public Sub BearbeitenBehaeltDieSpielstrafe()
+        TurnierVorbereiten("4auf2")
+        Dim Strafe = Bearbeitet(New BW_Daten(1, 1, 1, 4, -1, 0, 12, 9, 3))
+        Assert.That({Strafe.SpielPunkteLinks, Strafe.SpielPunkteRechts}, [Is].EqualTo({-1, 0}))
+    End Sub
+
+    ' A game and lane that is already scored can't be saved again from the new-entry dialog, also
+    ' after a points box is left.
+    <Test>
+    Public Sub NeueBewertungSpeichertKeineBestehende()
+        TurnierVorbereiten("4auf2")
+        locBW_Gesamt.Add(New BW_Daten(1, 1, 1, 4, 2, 0, 12, 9, 3))
+        Dim Maske As New FrmBewertungBearbeiten
+        Dim Speichern As Boolean = True
+        AddHandler Maske.Shown, Sub()
+                                    Maske.cmBSpielnr.SelectedIndex = 0
+                                    Maske.cmbBahnNr.SelectedIndex = 0
+                                    Verlassen(Maske, Maske.TxtStockPunkteLinks)
+                                    Speichern = Maske.btnOK.Enabled
+                                    Maske.btn_Cancel.PerformClick()
+                                End Sub
+        Maske.NeueBewertungen()
+        Assert.That(Speichern, [Is].False)
+    End Sub
+
+    ' Text that is no number in a game-penalty box, or in a stock box over the limit with a
+    ' penalty, gives the digits message when the box is left; the corrected result is saved.
+    <Test>
+    Public Sub KeineZifferMeldetNurZiffern()
+        TurnierVorbereiten("4auf2")
+        Dim Meldungen As New List(Of String)
+        Dim Links = Bearbeitet(New BW_Daten(1, 1, 1, 4, 2, 0, 12, 9, 3),
+                               Sub(Maske)
+                                   Maske.TxtSpielstrafenLinks.Text = "x"
+                                   Verlassen(Maske, Maske.TxtSpielstrafenLinks)
+                               End Sub, Meldungen)
+        Dim Rechts = Bearbeitet(New BW_Daten(1, 2, 3, 2, 1, 1, 0, 0, 0),
+                                Sub(Maske)
+                                    Maske.TxtStockPunkteRechts.Text = "30x"
+                                    Maske.TxtStrafPunkteRechts.Text = "1"
+                                    Verlassen(Maske, Maske.TxtStrafPunkteRechts)
+                                    Maske.TxtStockPunkteRechts.Text = "10"
+                                    Verlassen(Maske, Maske.TxtStockPunkteRechts)
+                                End Sub, Meldungen)
+        Assert.That(Meldungen, [Is].EqualTo({"nur Ziffern erlaubt!", "nur Ziffern erlaubt!"}))
+        Assert.That({Links.SpielPunkteLinks, Rechts.StockPunkteRechts}, [Is].EqualTo({2, 9}))
     End Sub
 
     ' Column 8 of the score list (StockDifferenz) sorts by the enum value at that position.
