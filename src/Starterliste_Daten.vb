@@ -200,13 +200,13 @@ Public Class StarterGesamt
 		Try
 			Select Case mySortierenNach
 				Case StarterSortierenNach.Verein
-					Return x.Verein.CompareTo(y.Verein)
+					Return String.Compare(x.Verein, y.Verein)
 				Case StarterSortierenNach.StartNr
 					Return x.StartNr.CompareTo(y.StartNr)
 				Case StarterSortierenNach.Kreis
-					Return x.Kreis.CompareTo(y.Kreis)
+					Return String.Compare(x.Kreis, y.Kreis)
 				Case Else
-					Return x.Verein.CompareTo(y.Verein)
+					Return String.Compare(x.Verein, y.Verein)
 			End Select
 		Catch ex As Exception
 			Return -1

@@ -47,6 +47,7 @@ Public Class Starterliste_Gesamt
 		Dim I As Integer
 		For I = 0 To locStarter_Gesamt.Count - 1
 			MySTarter = locStarter_Gesamt.Item(I)
+			NeuStartNr = MySTarter.StartNr
 			If NeuStartNr <> -1 Then
 				Dim NeuTeamdaten As Stockturnier.Starterlisten_Daten = New Stockturnier.Starterlisten_Daten
 				NeuTeamdaten.Verein = MySTarter.Verein
@@ -63,13 +64,12 @@ Public Class Starterliste_Gesamt
 	End sub
 
 	Public Sub Sortieren(ByVal SortierenNach As StarterListeSortierenNach)
-		' Any exception raised while sorting is swallowed here, so the caller gets no sign that
-		' sorting failed.
+		' An exception raised while sorting is reported, as StarterGesamt.Sortieren does.
 		Try
 			mySortierenNach = SortierenNach
 			Sort(AddressOf StarterVergleicher)
 		Catch ex As Exception
-
+			MsgBox("Daten nichtsortierbar", MsgBoxStyle.OkOnly, "Fehler")
 		End Try
 	End Sub
 	
@@ -78,17 +78,17 @@ Public Class Starterliste_Gesamt
 		Try
 			Select Case mySortierenNach
 				Case StarterListeSortierenNach.Verein
-					Return x.Verein.CompareTo(y.Verein)
+					Return String.Compare(x.Verein, y.Verein)
 				Case StarterListeSortierenNach.Kreis
-					Return x.Kreis.CompareTo(y.Kreis)
+					Return String.Compare(x.Kreis, y.Kreis)
 				Case StarterListeSortierenNach.StartNr
 					Return x.StarterNr.CompareTo(y.StarterNr)
 				Case Else
-					Return x.Verein.CompareTo(y.Verein)
+					Return String.Compare(x.Verein, y.Verein)
 			End Select
 		Catch ex As Exception
-			' A failed comparison, such as one on a Nothing Verein, counts as x before y, so the
-			' sort continues.
+			' String.Compare puts a Nothing name first, so a failed comparison counts as x before
+			' y only where something else throws.
 			Return -1
 		End Try
 		

@@ -61,6 +61,15 @@ Public Class TurnierStarterTests
         Assert.That(locStarter_Gesamt.ConvertAll(Function(S) S.StartNr), [Is].EqualTo({1, 2, 3, 4}))
     End Sub
 
+    ' StarterFiltern copies each starter with its own start number.
+    <Test>
+    Public Sub StarterFilternBehaeltDieStartnummern()
+        locStarter_Gesamt = New StarterGesamt From {New StarterDaten(2, "EC Adler", "", "", "", "", ""), New StarterDaten(1, "SC Eiche", "", "", "", "", "")}
+        Dim Liste As New Starterliste_Gesamt
+        Liste.StarterFiltern("", "")
+        Assert.That(Liste.ConvertAll(Function(S) S.StarterNr), [Is].EqualTo({2, 1}))
+    End Sub
+
     <Test>
     Public Sub DateinameOhneOrdnerUndEndung()
         Dim Pfad As String = IO.Path.Combine(IO.Path.GetTempPath(), "Herbst.Cup.turxml")
