@@ -29,14 +29,11 @@ Public Class FrmStarter
         End If
         FrmMain.TsmStarter.Visible = True
         FrmMain.TsmStarter.Enabled = True
-        ' If the list exists but its count differs from AnzahlMannschaften, neither branch runs,
-        ' and TsmBewertung and TsslInfo keep whatever state they had.
-        If Not locStarter_Gesamt Is Nothing Then
-
-            If locStarter_Gesamt.Count = AnzahlMannschaften Then
-                FrmMain.TsmBewertung.Enabled = True
-                FrmMain.TsslInfo.Text = ""
-            End If
+        ' A missing list, or one whose count differs from AnzahlMannschaften, turns scoring off
+        ' and shows the hint.
+        If Not locStarter_Gesamt Is Nothing AndAlso locStarter_Gesamt.Count = AnzahlMannschaften Then
+            FrmMain.TsmBewertung.Enabled = True
+            FrmMain.TsslInfo.Text = ""
         Else
             FrmMain.TsmBewertung.Enabled = False
             FrmMain.TsslInfo.Text = "Startliste noch nicht vollständig"
@@ -47,8 +44,8 @@ Public Class FrmStarter
 
 
     ''' <summary>
-    ''' Any exception during setup, such as a missing start list, is caught and reported only as "no
-    ''' tournament loaded".
+    ''' Any exception during setup, such as a missing start list, is caught and reported as "no
+    ''' tournament loaded" with its own message.
     ''' </summary>
     Protected Overrides Sub OnLoad(e As EventArgs)
         Try
@@ -68,7 +65,7 @@ Public Class FrmStarter
             Dim wi = Me.Size.Width
             MyBase.Show()
         Catch ex As Exception
-            MsgBox("noch kein Turnier geladen", MsgBoxStyle.Information, "Fehlende Daten")
+            MsgBox("noch kein Turnier geladen" & vbNewLine & ex.Message, MsgBoxStyle.Information, "Fehlende Daten")
         End Try
     End Sub
 
@@ -190,11 +187,11 @@ Public Class FrmStarter
             Me.Text = "Starterliste aus Datei: " & Importdialog.FileName
             TsmStarterlisteSpeichern.Enabled = True
             ' The loaded collection replaces locStarter_Gesamt completely, and scoring is enabled
-            ' below whatever its count is.
+            ' below only when it holds the configured number of teams.
             locStarter_Gesamt = StarterGesamt.XmlDeserialize(Importdialog.FileName)
             FrmMain.TsmStarterlisteDrucken.Enabled = True
             ElementeDarstellen()
-            FrmMain.TsmBewertung.Enabled = True
+            FrmMain.TsmBewertung.Enabled = locStarter_Gesamt.Count = Globales.AnzahlMannschaften
             MsgBox("Datei unter dem Turniernamen speichern und Starter neu laden", vbInformation, "Starterliste in Turnier integrieren?")
             Importdialog = Nothing
         End If
@@ -296,10 +293,10 @@ Public Class FrmStarter
     End Sub
 
     ''' <summary>
-    ''' Also runs on double-click and when the list gains focus. The edit dialog receives the tagged
-    ''' object itself, and the unsaved flag is set whether or not anything changed.
+    ''' Also runs on double-click. The edit dialog receives the tagged object itself, and the
+    ''' unsaved flag is set whether or not anything changed.
     ''' </summary>
-    Private Sub TsmBearbeiten_Click(sender As Object, e As EventArgs) Handles TsmBearbeiten.Click, LvwStarter.DoubleClick, LvwStarter.Enter
+    Private Sub TsmBearbeiten_Click(sender As Object, e As EventArgs) Handles TsmBearbeiten.Click, LvwStarter.DoubleClick
         If LvwStarter.SelectedIndices.Count > 0 Then
             Dim selectedStarter As StarterDaten = LvwStarter.SelectedItems(0).Tag
             frmStarterbearbeiten.Bearbeiten(selectedStarter)

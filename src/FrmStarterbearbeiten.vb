@@ -19,7 +19,6 @@ Public Class frmStarterbearbeiten
         Using Me
             myStarter = starter_old
             Me.Text = "Starter bearbeiten"
-            DatenInMaske(starter_old)
             ' A white club field counts as already checked, so BtnNeuerStarter_Click skips
             ' CheckVerein for it.
             txtVerein.BackColor = Color.White
@@ -32,6 +31,7 @@ Public Class frmStarterbearbeiten
             For i = 0 To AnzahlMannschaften - 1            'Menge der Startnummern auf Mannschaftsmenge anpassen
                 cmbStartnr.Items.Add(Str(i + 1))
             Next
+            DatenInMaske(starter_old)
             Me.ShowDialog()
             If Me.DialogResult = DialogResult.OK Then
                 ' On Cancel this copy is skipped and myStarter is returned as it was passed in.
@@ -79,9 +79,9 @@ Public Class frmStarterbearbeiten
         txtSch2.Text = starter.Schuetze2
         txtSch3.Text = starter.Schuetze3
         txtSch4.Text = starter.Schuetze4
-        ' StartNr 3 selects the third item; 0 gives -1, which clears the selection. The value must
-        ' lie between 0 and the item count.
-        cmbStartnr.SelectedIndex = starter.StartNr - 1
+        ' The number goes into the text, where TextChanged checks it, so a number outside the list
+        ' is shown and refused rather than thrown on.
+        cmbStartnr.Text = starter.StartNr.ToString
         cmbStartnr.BackColor = Color.Yellow
     End Sub
     ''' <summary>
@@ -169,12 +169,15 @@ Public Class frmStarterbearbeiten
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     Private Sub CmbStartnr_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbStartnr.TextChanged
-        ' Val reads the leading number, so " 12" gives 12, "3a" gives 3 and "abc" gives 0. Setting
-        ' Text raises TextChanged once more, and that second pass finds the text unchanged.
-        Dim i As Double = Val(Me.cmbStartnr.Text)
-        Me.cmbStartnr.Text = CInt(i).ToString()
-        ' Only values above the team count are reported. With 8 teams, "9" shows the message and
-        ' the text stays "9", while "0" passes.
+        ' Val reads the leading number, so " 12" gives 12, "3a" gives 3 and "abc" gives 0; a number
+        ' past the Integer range is rounded as a Double. Setting Text raises TextChanged once more,
+        ' and that second pass finds the text unchanged.
+        Dim i As Double = Math.Round(Val(Me.cmbStartnr.Text))
+        Me.cmbStartnr.Text = i.ToString()
+        ' The OK buttons take only 1 to the team count. Values above it are reported: with 8 teams,
+        ' "9" shows the message, while "0", also what an empty box gives, only keeps them off.
+        btn_OK.Enabled = i >= 1 And i < AnzahlMannschaften + 1
+        btnNeuerStarter.Enabled = btn_OK.Enabled
         If i < AnzahlMannschaften + 1 Then
             cmbStartnr.BackColor = Color.White
             cmbStartnr.ForeColor = Color.Black

@@ -61,6 +61,51 @@ Public Class TurnierStarterTests
         Assert.That(locStarter_Gesamt.ConvertAll(Function(S) S.StartNr), [Is].EqualTo({1, 2, 3, 4}))
     End Sub
 
+    ' The starter dialog takes only start numbers from 1 to the team count: a new starter with 9
+    ' or 0 of 4 can't be confirmed, and a stored 16 is shown and refused instead of throwing.
+    <Test>
+    Public Sub StartnummerAusserhalbDerMannschaftenWirdNichtUebernommen()
+        AnzahlMannschaften = 4
+        For Each Nr In {"9", "0"}
+            Dim Maske As New frmStarterbearbeiten
+            Dim Neu As StarterDaten = Nothing
+            AddHandler Maske.Shown, Sub()
+                                        Maske.txtVerein.Text = "EC Adler"
+                                        Maske.cmbStartnr.Text = Nr
+                                        Maske.btnNeuerStarter.PerformClick()
+                                        If Maske.DialogResult = DialogResult.None Then Maske.btn_Cancel.PerformClick()
+                                    End Sub
+            Geschlossen(Sub() Neu = Maske.NeuerStarter(), Maske)
+            Assert.That(Neu.StartNr, [Is].EqualTo(100), "Startnummer " & Nr)
+        Next
+        Dim Alt As New StarterDaten(16, "SC Eiche", "", "", "", "", "")
+        Dim Bearbeitet As StarterDaten = Nothing
+        Dim Dialog As New frmStarterbearbeiten
+        AddHandler Dialog.Shown, Sub() Dialog.btn_Cancel.PerformClick()
+        Assert.That(Geschlossen(Sub() Bearbeitet = Dialog.Bearbeiten(Alt), Dialog), [Is].EqualTo({"Eingabefehler durch: 16"}))
+        Assert.That(Bearbeitet.StartNr, [Is].EqualTo(16))
+    End Sub
+
+    ' FrmStarter's list taking the focus from another control with a team selected opens no edit
+    ' dialog.
+    <Test>
+    Public Sub ListeImFokusOeffnetKeinenDialog()
+        AnzahlMannschaften = 4 : locStarter_Gesamt = New StarterGesamt
+        For Nr As Integer = 1 To 4
+            locStarter_Gesamt.Add(New StarterDaten(Nr, "Verein " & Nr, "", "", "", "", ""))
+        Next
+        Using Liste As New FrmStarter
+            Liste.Show()
+            Dim Vorher As New TextBox
+            Liste.Controls.Add(Vorher)
+            Liste.LvwStarter.Items(0).Selected = True
+            Assert.That(Geschlossen(Sub()
+                                        Vorher.Focus()
+                                        Liste.LvwStarter.Focus()
+                                    End Sub), [Is].Empty)
+        End Using
+    End Sub
+
     ' StarterFiltern copies each starter with its own start number.
     <Test>
     Public Sub StarterFilternBehaeltDieStartnummern()
