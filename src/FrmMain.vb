@@ -52,10 +52,13 @@ Public Class FrmMain
             If My.Computer.FileSystem.FileExists(aktfname + ".turxml") Then
                 PubTurnier.XMLSerialize(aktfname + ".turxml")
             End If
-            If My.Computer.FileSystem.FileExists(aktfname + ".bwxml") Then
+            ' Scores are loaded and entered only with a starter list. Without one (a tournament
+            ' save releases it, a tournament without its starter file has none) the score set in
+            ' memory is not the file's and is not written over it.
+            If My.Computer.FileSystem.FileExists(aktfname + ".bwxml") AndAlso locStarter_Gesamt IsNot Nothing AndAlso locStarter_Gesamt.Count > 0 Then
                 locBW_Gesamt.XMLSerialize(aktfname + ".bwxml")
             End If
-            If My.Computer.FileSystem.FileExists(aktfname + ".stxml") Then
+            If My.Computer.FileSystem.FileExists(aktfname + ".stxml") AndAlso locStarter_Gesamt IsNot Nothing Then
                 locStarter_Gesamt.XMLSerialize(aktfname + ".stxml")
             End If
             Close()
@@ -65,7 +68,7 @@ Public Class FrmMain
     End Sub
 
     Private Sub StarterToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        FrmAuswertung.MdiParent = Me
+        FrmStarter.MdiParent = Me
         FrmStarter.Show()
     End Sub
 
@@ -124,9 +127,12 @@ Public Class FrmMain
                 If DataChanged Then
                     TurnierSpeichernMain()
                 End If
-                ' The score set starts empty for a tournament without a score file yet.
+                ' The score set starts empty for a tournament without a score file yet, and
+                ' evaluation stays off until one is loaded below.
                 BW_FileName = Data_file_path + DateiKuerzel + ".bwxml"
                 locBW_Gesamt = New Bewertung_Gesamt
+                TsmAuswerten.Enabled = False
+                TmErgebnisseDrucken.Enabled = False
 
                 Me.Text = DateiKuerzel
                 Starter_FileName = Data_file_path + DateiKuerzel + ".stxml"
@@ -176,11 +182,10 @@ Public Class FrmMain
     ''' <summary>
     ''' The preparation form's fields are copied into PubTurnier and written to
     ''' &lt;Data_file_path&gt;&lt;abbreviation&gt;.turxml. CInt on the team and lane labels throws
-    ''' on non-numeric text, and the catch reports it as a failed save. DataChanged is cleared first
-    ''' and set to True again only when the save has succeeded.
+    ''' on non-numeric text, and the catch reports it as a failed save. DataChanged is cleared only
+    ''' when the save has succeeded.
     ''' </summary>
     Private Sub TurnierSpeichernMain()
-        DataChanged = False
         Try
             Dim sf As New SaveFileDialog()
 
@@ -208,7 +213,7 @@ Public Class FrmMain
             TsmAuswerten.Enabled = False
             locStarter_Gesamt = Nothing
             locBW_Gesamt = New Bewertung_Gesamt
-            DataChanged = True
+            DataChanged = False
         Catch ex As Exception
             Beep()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "speichern nicht erfolgreich")
@@ -248,6 +253,7 @@ Public Class FrmMain
                     qdialog.Dispose()
                     Exit Sub
                 End If
+                qdialog.Dispose()
             Next
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -287,7 +293,7 @@ Public Class FrmMain
             For x = 1 To inhalt.PrintDINA4_Seiten
                 inhalt.PrintPageNr = x
                 inhalt.PrintFromStartNr = (x - 1) * inhalt.PrintKKProSeite + 1
-                ' The same dialog instance is reused for every page.
+                ' The same dialog instance is reused for every page, and disposed after the last.
                 Dim res = kkdialog.DialogDarstellen(inhalt)
 
                 If res = DialogResult.Cancel Then
@@ -295,6 +301,7 @@ Public Class FrmMain
                     Exit Sub
                 End If
             Next
+            kkdialog.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -309,10 +316,8 @@ Public Class FrmMain
         Try
             Dim inhalt As New ClassStartL
             Dim startlist As New FrmDruckeStartlisteNeu
-            Dim res = startlist.DialogDarstellen(inhalt)
-            If res = DialogResult.Cancel Then
-                startlist.Dispose()
-            End If
+            startlist.DialogDarstellen(inhalt)
+            startlist.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -380,6 +385,7 @@ Public Class FrmMain
                     Exit Sub
                 End If
             Next
+            kkdialog.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

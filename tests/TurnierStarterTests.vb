@@ -115,6 +115,26 @@ Public Class TurnierStarterTests
         Assert.That(Liste.ConvertAll(Function(S) S.StarterNr), [Is].EqualTo({2, 1}))
     End Sub
 
+    ' Choosing a tournament that has no starter or score file in FrmMain turns evaluation and the
+    ' result print off, as its empty score set has nothing to rank.
+    <Test>
+    Public Sub TurnierOhneDateienSchaltetAuswertungAus()
+        Dim Ordner As String = IO.Path.Combine(IO.Path.GetTempPath(), "ohnedateien")
+        IO.Directory.CreateDirectory(Ordner)
+        Data_file_path = Ordner & IO.Path.DirectorySeparatorChar
+        DataChanged = False
+        PubTurnier = New TurnierDaten With {.MyDateiKuerzel = "leer", .MyAnzahlMannschaften = 4, .MyAnzahlBahnen = 2}
+        Dim Maske = Stockturnier.My.MyProject.Forms.FrmVorbereitung
+        AddHandler Maske.Shown, Sub() Maske.BtnOK.PerformClick()
+        Using Haupt As New FrmMain
+            Haupt.Show()
+            Haupt.TsmAuswerten.Enabled = True : Haupt.TmErgebnisseDrucken.Enabled = True
+            Haupt.TsmTurnier.PerformClick()
+            Assert.That({Haupt.TsmAuswerten.Enabled, Haupt.TmErgebnisseDrucken.Enabled}, [Is].EqualTo({False, False}))
+        End Using
+        PubTurnier = New TurnierDaten
+    End Sub
+
     <Test>
     Public Sub DateinameOhneOrdnerUndEndung()
         Dim Pfad As String = IO.Path.Combine(IO.Path.GetTempPath(), "Herbst.Cup.turxml")
