@@ -197,7 +197,6 @@ Public Class FrmVorbereitung
             Exit Sub
         Else
             DateiKuerzel = TxtDateiKuerzel.Text
-            DataChanged = False
         End If
 
         '--- alle Eingabefelder updaten anyway ---
@@ -242,13 +241,14 @@ Public Class FrmVorbereitung
             End With
             ' After a save the rating menu becomes available while the evaluation menu stays off.
             ' The cached starter and result data are dropped so nothing from a previous tournament
-            ' stays in them.
+            ' stays in them. The saved data counts as unchanged; a cancelled or failed save leaves
+            ' the flag as it was.
             FrmMain.TsmBewertung.Enabled = True ' special solution for this form
             ' ----- must be inactive until a tourn. file is selected or saved -----
             FrmMain.TsmAuswerten.Enabled = False
             locStarter_Gesamt = Nothing   ' may be differnt Starter and/or Ergebnis
             locBW_Gesamt = New Bewertung_Gesamt ' if another turnier is loaded
-            DataChanged = True
+            DataChanged = False
 
         Catch ex As Exception
             Beep()
@@ -281,11 +281,11 @@ Public Class FrmVorbereitung
                     TxtDateiKuerzel.BackColor = Color.White
                     DateiKuerzel = TxtDateiKuerzel.Text
                     Spielplan = LblMannschaften.Text & "auf" & LblBahnen.Text
+                    ' Cleared after DatenInMaske, whose control updates set the flag; a cancelled
+                    ' dialog leaves it as it was.
+                    DataChanged = False
                 End If
             End With
-            ' Cleared after DatenInMaske, whose control updates set the flag. This line is also
-            ' reached when the dialog is cancelled.
-            DataChanged = False
 
         Catch ex As Exception
             ' Reached when the file does not deserialize, or when its data cannot be shown. In the
@@ -559,9 +559,11 @@ Public Class FrmVorbereitung
                     LblImage.Text = LogoFileName
                     DataChanged = True
                 Else
-                    ' Cancelling clears the stored left-logo name, so a following OK or save
-                    ' records none. The picture box itself is not cleared.
+                    ' Cancelling clears the left logo, so a following OK or save records none, as
+                    ' the cleared picture box shows.
                     LogoFileName = Nothing
+                    ImageLogo = Nothing
+                    PictureBoxLogo.Image = Nothing
                 End If
             End With
             FileClose()
@@ -582,15 +584,15 @@ Public Class FrmVorbereitung
                     .FileName = target
                     .DefaultExt = "*.jpg"
                     .Filter = LblImage.Text & " (*.jpg)|*.jpg|Alle Dateien (*.*)|*.*"    ' don`t change here; GetPurFilename 
-                    ' Cancelling here keeps the name from the first step, though no copy was
-                    ' written to the data folder.
+                    ' Cancelling here, or a failed write, keeps the name from the first step, though
+                    ' no copy was written to the data folder; the failure is shown.
                     If .ShowDialog() = DialogResult.Cancel Then Exit Sub
                     Dim e1 As Exception
                     Try ' save to selected directory
-                        ' Errors while writing are swallowed, and the next line records the chosen
-                        ' name either way.
                         PictureBoxLogo.Image.Save(.FileName)
                     Catch e1
+                        MsgBox(Title:="Logo nicht gespeichert", Prompt:=e1.Message, Buttons:=MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
                     ' Only the file-name part is kept, matching how DatenInMaske rebuilds the path
                     ' from Data_file_path.
@@ -633,6 +635,8 @@ Public Class FrmVorbereitung
                     DataChanged = True
                 Else
                     LogoRFileName = Nothing
+                    ImageLogoR = Nothing
+                    PictureBoxLogoR.Image = Nothing
                 End If
             End With
             FileClose()
@@ -653,6 +657,8 @@ Public Class FrmVorbereitung
                     Try ' save to selected directory
                         PictureBoxLogoR.Image.Save(.FileName)
                     Catch e1
+                        MsgBox(Title:="Logo nicht gespeichert", Prompt:=e1.Message, Buttons:=MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
                     LogoRFileName = GetFilename(.FileName)
                 End With
