@@ -183,7 +183,7 @@ Public Class FrmDruckeStartlisteNeu
                 .Logo = GetLogoImage(Data_file_path & LogoFileName)
                 For zeile As Integer = 1 To locStarterListe_Gesamt.Count
 
-                    .Liste = zeile.ToString & "     " & GetVerein4StartNr(zeile) & vbNewLine
+                    .Liste &= zeile.ToString & "     " & GetVerein4StartNr(zeile) & vbNewLine
 
                 Next
             End With
@@ -191,6 +191,7 @@ Public Class FrmDruckeStartlisteNeu
             'Drucken durchführen
             Dim frmListend As New FrmListendruck
             If frmListend.DialogDarstellen(Inhalt) = Windows.Forms.DialogResult.Cancel Then frmListend.Dispose() : Exit Sub
+            frmListend.Dispose()
 
             Dim pd As PrintDialog
             pd = New PrintDialog
@@ -226,27 +227,29 @@ Public Class FrmDruckeStartlisteNeu
                 If .ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
             End With
 
-            ' The StreamWriter(path) constructor overwrites an existing file.
-            Dim F As New IO.StreamWriter(SFD.FileName)
+            ' The StreamWriter(path) constructor overwrites an existing file; Using closes it also
+            ' when a line fails.
+            Using F As New IO.StreamWriter(SFD.FileName)
 
-            F.WriteLine(Ueberschrift1 & ";" & Ueberschrift2 & ";" & Ueberschrift3)
-            ' The comment texts are written into the header whether or not the comment checkbox is
-            ' ticked.
-            F.WriteLine(Ueberschrift4 & ";" & txtKommentar1.Text)
-            F.WriteLine(txtKommentar2.Text)
-            F.WriteLine(MyInhalt.ListeH1)
+                F.WriteLine(Ueberschrift1 & ";" & Ueberschrift2 & ";" & Ueberschrift3)
+                ' The comment texts are written into the header whether or not the comment checkbox is
+                ' ticked.
+                F.WriteLine(Ueberschrift4 & ";" & txtKommentar1.Text)
+                F.WriteLine(txtKommentar2.Text)
+                F.WriteLine(MyInhalt.ListeH1)
 
-            For zeile As Integer = 1 To locStarter_Gesamt.Count
-                startLine = zeile.ToString & " ; " & GetVerein4StartNr(zeile)
-                If check_Kreis.Checked = True Then startLine = startLine & ";Kreis: " & GetKreiStarterNr(zeile.ToString)
-                F.WriteLine(startLine)
-            Next
-            ' When comments are enabled, the first comment is repeated after the team rows.
-            If check_Kommentar.Checked = True Then F.WriteLine(txtKommentar1.Text)
+                For zeile As Integer = 1 To locStarter_Gesamt.Count
+                    startLine = zeile.ToString & " ; " & GetVerein4StartNr(zeile)
+                    If check_Kreis.Checked = True Then startLine = startLine & ";Kreis: " & GetKreiStarterNr(zeile.ToString)
+                    F.WriteLine(startLine)
+                Next
+                ' When comments are enabled, the first comment is repeated after the team rows.
+                If check_Kommentar.Checked = True Then F.WriteLine(txtKommentar1.Text)
 
-            startLine = Nothing
+                startLine = Nothing
 
-            F.Close()
+                F.Close()
+            End Using
 
             Me.Close()
         Catch ex As Exception

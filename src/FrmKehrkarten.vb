@@ -633,7 +633,9 @@ Public Class FrmKehrkarten
             ' current schedule index in the title to help locate the entry that stopped the scan.
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Fehler" + CStr(startMySpiegel))
         End Try
-
+        ' The page's fonts, pens and brush are released once it is drawn.
+        FrmTitleFont.Dispose() : HeaderFont2.Dispose() : HeaderFont3.Dispose() : TextFont.Dispose() : Kehrenfont.Dispose() : KKEckFont.Dispose()
+        GridPen1.Dispose() : GridPen2.Dispose() : RedPen1.Dispose() : ISolidBrush1.Dispose()
 
     End Sub
 
@@ -765,10 +767,11 @@ Public Class FrmKehrkarten
             Globales.pubPD.Dispose()
 
             ' Setting DialogResult closes the modal form, so DialogDarstellen returns OK. If
-            ' printing fails, the beep is the only feedback and the dialog stays open.
+            ' printing fails, its message is shown and the dialog stays open.
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             Beep()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler")
 
         End Try
 

@@ -191,6 +191,7 @@ Public Class FrmQuittungen
             For i As Single = myRand_X To myBreite - myRand_X Step myGridSize.Width / 2
                 g.FillRectangle(MyBrush, i, myRand_Y + y2 * (15), x2, myGridLineWidth)
             Next
+            MyBrush.Dispose()
             ' After every third receipt (start numbers 3, 6, 9, ...) the page number is printed.
             If (k + 1) Mod 3 = 0 Then g.DrawString("Seite " & Me.MyInhalt.Print_Seite, myfont09, Brushes.Black, myRand_X + x2 * 30, myRand_Y + CInt(y2 * 14.5))
 
@@ -202,6 +203,9 @@ Public Class FrmQuittungen
         ' The total is the team count divided by 3 and rounded up, so 10 teams give 4 pages.
         lBl_aktSeite.Text = (Me.MyInhalt.Print_Seite).ToString
         lbl_Seitenzahl.Text = ((AnzahlMannschaften + 2) \ 3).ToString
+        ' The page's fonts and pens are released once it is drawn.
+        myfont20.Dispose() : myfont16.Dispose() : myfont14.Dispose() : myfont10.Dispose() : myfont09.Dispose() : myfont12.Dispose()
+        myPen.Dispose() : myPen2.Dispose() : myPen3.Dispose()
 
     End Sub
     ''' <summary>

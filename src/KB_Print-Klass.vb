@@ -11,7 +11,7 @@ Public Class ClassBahnPrint
     Public Ueberschrift1 As String = Globales.Ueberschrift1
     Public Ueberschrift2 As String = Globales.Ueberschrift2
     Public Ueberschrift3 As String = Globales.Ueberschrift3
-    Public Ueberschrift4 As String = Globales.Ueberschrift3
+    Public Ueberschrift4 As String = Globales.Ueberschrift4
 
     ''' <summary>
     ''' Plain counters; nothing in these classes resets them, so a caller reusing an object for
@@ -28,7 +28,7 @@ Public Class ClassKehrPrint
     Public Ueberschrift1 As String = Globales.Ueberschrift1
     Public Ueberschrift2 As String = Globales.Ueberschrift2
     Public Ueberschrift3 As String = Globales.Ueberschrift3
-    Public Ueberschrift4 As String = Globales.Ueberschrift3
+    Public Ueberschrift4 As String = Globales.Ueberschrift4
 
     ''' <summary>
     ''' Read from Globales.ImageLogo once, at construction; the field refers to the same Image
@@ -96,7 +96,7 @@ Public Class ClassQPrint
     Public Ueberschrift1 As String = Globales.Ueberschrift1
     Public Ueberschrift2 As String = Globales.Ueberschrift2
     Public Ueberschrift3 As String = Globales.Ueberschrift3
-    Public Ueberschrift4 As String = Globales.Ueberschrift3
+    Public Ueberschrift4 As String = Globales.Ueberschrift4
 
     Public KomentarRechts1, KomentarRechts2, KomentarRechts3 As String
 
