@@ -587,16 +587,15 @@ Module Globales
                     Schuetzen = Schuetzen & SetzDaten.Schuetze1
                 End If
                 If SetzDaten.Schuetze2 > Nothing Then
-                    ' The separator is added whenever a later name is present, independent of
-                    ' earlier ones. Schuetze1 "A" with Schuetze3 "C" gives "A, C", while an empty
-                    ' Schuetze1 with Schuetze2 "B" gives ", B".
-                    Schuetzen = Schuetzen & ", " & SetzDaten.Schuetze2
+                    ' The separator goes only between names. Schuetze1 "A" with Schuetze3 "C" gives
+                    ' "A, C", and an empty Schuetze1 with Schuetze2 "B" gives "B".
+                    Schuetzen = If(Schuetzen > Nothing, Schuetzen & ", ", "") & SetzDaten.Schuetze2
                 End If
                 If SetzDaten.Schuetze3 > Nothing Then
-                    Schuetzen = Schuetzen & ", " & SetzDaten.Schuetze3
+                    Schuetzen = If(Schuetzen > Nothing, Schuetzen & ", ", "") & SetzDaten.Schuetze3
                 End If
                 If SetzDaten.Schuetze4 > Nothing Then
-                    Schuetzen = Schuetzen & ", " & SetzDaten.Schuetze4
+                    Schuetzen = If(Schuetzen > Nothing, Schuetzen & ", ", "") & SetzDaten.Schuetze4
                 End If
                 ' Returns inside the loop, so only the first entry with this number contributes
                 ' names.
@@ -718,11 +717,9 @@ Module Globales
 
         Try
 
-            ' And, not AndAlso, evaluates all three tests even when IsNumeric fails; Val then
-            ' returns 0 for text it cannot read. IsNumeric follows the current culture, while Val
-            ' reads only a period as the decimal point. So under a German culture "2,5" counts as
-            ' numeric, yet Val gives 2, and the range check uses 2.
-            If IsNumeric(Text) And Val(Text) >= low And Val(Text) <= high Then
+            ' IsNumeric and CDbl both follow the current culture, so under a German culture "2,5"
+            ' counts as numeric and the range check uses 2.5; AndAlso converts only numeric text.
+            If IsNumeric(Text) AndAlso CDbl(Text) >= low AndAlso CDbl(Text) <= high Then
                 Return True
             Else
                 Return False

@@ -69,9 +69,12 @@ Public Class Bwertungs_logik
             Dim WriteFileStream As New System.IO.StreamWriter(Dateiname)
 
             ' Serialisieren Sie die Datei und schließen Sie den TextWriter.
-            SerializerObj.Serialize(WriteFileStream, Me)
-            WriteFileStream.Flush()
-            WriteFileStream.Close()
+            Try
+                SerializerObj.Serialize(WriteFileStream, Me)
+                WriteFileStream.Flush()
+            Finally
+                WriteFileStream.Close()
+            End Try
         End Sub
         ''' <summary>
         ''' Creating the StreamWriter truncates the file, and nothing is written before it is
@@ -368,12 +371,12 @@ Public Class Bewertung_Gesamt
             ' Serialisieren Sie die Datei und schließen Sie den TextWriter.
             SerializerObj.Serialize(WriteFileStream, Me)
             WriteFileStream.Flush()
-            WriteFileStream.Close()
 
         Catch ex As Exception
             MsgBox(ex.Message)
 
-
+        Finally
+            WriteFileStream.Close()
         End Try
 
     End Sub
