@@ -46,14 +46,19 @@ Public Class TurnierStarterTests
         PubTurnier = New TurnierDaten
     End Sub
 
-    ' FrmStarter's "Neuer Starter" on a full list of a 4-team tournament gives the limit message
-    ' instead of an entry dialog, and every team keeps its start number.
-    <Test>
-    Public Sub VolleStarterlisteNimmtKeineWeitereMannschaft()
+    ' A 4-team tournament with its full starter list.
+    Private Shared Sub VierMannschaften()
         AnzahlMannschaften = 4 : locStarter_Gesamt = New StarterGesamt
         For Nr As Integer = 1 To 4
             locStarter_Gesamt.Add(New StarterDaten(Nr, "Verein " & Nr, "", "", "", "", ""))
         Next
+    End Sub
+
+    ' FrmStarter's "Neuer Starter" on a full list of a 4-team tournament gives the limit message
+    ' instead of an entry dialog, and every team keeps its start number.
+    <Test>
+    Public Sub VolleStarterlisteNimmtKeineWeitereMannschaft()
+        VierMannschaften()
         Using Liste As New FrmStarter
             Liste.Show()
             Assert.That(Geschlossen(Sub() Liste.TsmNeuerStarter.PerformClick()), [Is].EqualTo({"Hinweis! "}))
@@ -90,10 +95,7 @@ Public Class TurnierStarterTests
     ' dialog.
     <Test>
     Public Sub ListeImFokusOeffnetKeinenDialog()
-        AnzahlMannschaften = 4 : locStarter_Gesamt = New StarterGesamt
-        For Nr As Integer = 1 To 4
-            locStarter_Gesamt.Add(New StarterDaten(Nr, "Verein " & Nr, "", "", "", "", ""))
-        Next
+        VierMannschaften()
         Using Liste As New FrmStarter
             Liste.Show()
             Dim Vorher As New TextBox
