@@ -247,8 +247,6 @@ Public Class FrmDruckeStartlisteNeu
                 If check_Kommentar.Checked = True Then F.WriteLine(txtKommentar1.Text)
 
                 startLine = Nothing
-
-                F.Close()
             End Using
 
             Me.Close()
