@@ -221,7 +221,7 @@ Public Class FrmAuswertung
         End With
     End Sub
 
-    Private Sub BtnEnde__Click(sender As Object, e As EventArgs) Handles btnEnde2.Click
+    Private Sub BtnEnde2_Click(sender As Object, e As EventArgs) Handles btnEnde2.Click
         MyBase.Close()
     End Sub
 
@@ -387,7 +387,7 @@ Public Class FrmAuswertung
     ''' Writes a semicolon-separated file: two heading lines, the column titles, then every ListView
     ''' row in its current on-screen order.
     ''' </summary>
-    Private Sub BtnExport2_Click_1(sender As Object, e As EventArgs) Handles btnExport2.Click
+    Private Sub BtnExport2_Click(sender As Object, e As EventArgs) Handles btnExport2.Click
         Dim Zeile As String = Nothing
         Dim locStream As StreamWriter
         Dim locDialSaveAus As New SaveFileDialog

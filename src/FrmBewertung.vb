@@ -376,7 +376,7 @@ Public Class FrmBewertung
         End With
     End Sub
 
-    Private Sub TsmLöschen_Click_1(sender As Object, e As EventArgs) Handles tsmLöschen.Click
+    Private Sub TsmLöschen_Click(sender As Object, e As EventArgs) Handles tsmLöschen.Click
         Dim itmX As ListViewItem
         Dim result As Integer
 
@@ -426,7 +426,7 @@ Public Class FrmBewertung
     ''' <summary>
     ''' Closing the form triggers OnClosed, which restores the main form's menu item.
     ''' </summary>
-    Private Sub TsmEnde_Click_1(sender As Object, e As EventArgs) Handles tsmEnde.Click
+    Private Sub TsmEnde_Click(sender As Object, e As EventArgs) Handles tsmEnde.Click
         Dim Str As String = Data_file_path & DateiKuerzel & ".bwxml"
         Me.Close()
     End Sub

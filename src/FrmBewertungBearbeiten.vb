@@ -236,7 +236,7 @@ Public Class FrmBewertungBearbeiten
     ''' btnOK has no DialogResult in the designer, so setting OK here is what makes the callers run
     ''' DatenAusMaske.
     ''' </summary>
-    Private Sub BtnNeueBewertung_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+    Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub

@@ -136,7 +136,7 @@ Public Class FrmDruckeStartlisteNeu
         End If
     End Sub
 
-    Private Sub Check_Schuetzen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles check_Kommentar.CheckedChanged
+    Private Sub Check_Kommentar_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles check_Kommentar.CheckedChanged
         ' Only visibility is toggled; printing and export still decide by the checkbox, not by
         ' whether the boxes are shown.
         If check_Kommentar.Checked = True Then
@@ -214,7 +214,7 @@ Public Class FrmDruckeStartlisteNeu
     ''' ListeH1), then one line per team in the form "n ; club", with ";Kreis: …" appended when the
     ''' checkbox is ticked.
     ''' </summary>
-    Private Sub BtnExport2_Click(sender As Object, e As EventArgs) Handles btnExport.Click
+    Private Sub BtnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
 
         Dim startLine As String = Nothing
         Dim SFD As New SaveFileDialog
@@ -257,7 +257,7 @@ Public Class FrmDruckeStartlisteNeu
             Me.Close()
         End Try
     End Sub
-    Private Sub BtnEnde2_Click(sender As Object, e As EventArgs) Handles btnEnde.Click
+    Private Sub BtnEnde_Click(sender As Object, e As EventArgs) Handles btnEnde.Click
         ' Ende reports OK like printing does, so the caller cannot tell the two apart from the
         ' result.
         Me.DialogResult = DialogResult.OK

@@ -43,7 +43,7 @@ Public Class FrmMain
     ''' only after every save has succeeded; an exception leaves the main window open and shows the
     ''' message.
     ''' </summary>
-    Private Sub EndeToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles EndeToolStripMenuItem.Click
+    Private Sub EndeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EndeToolStripMenuItem.Click
         Try
             FrmStarter.Close()
             FrmListendruck.Close()
@@ -76,7 +76,7 @@ Public Class FrmMain
     ''' Wired to both the evaluation menu and the result-list print item, so both open the same
     ''' evaluation window as an MDI child.
     ''' </summary>
-    Private Sub AuswertenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TsmAuswerten.Click, TmErgebnisseDrucken.Click
+    Private Sub TsmAuswerten_Click(sender As Object, e As EventArgs) Handles TsmAuswerten.Click, TmErgebnisseDrucken.Click
         FrmAuswertung.MdiParent = Me
         FrmAuswertung.Show()
     End Sub
@@ -221,7 +221,7 @@ Public Class FrmMain
 
     End Sub
 
-    Private Sub TurnierquittungenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TsmTurnierQuittungen.Click
+    Private Sub TsmTurnierQuittungen_Click(sender As Object, e As EventArgs) Handles TsmTurnierQuittungen.Click
         Try
 
             Dim inhalt As New ClassQPrint

@@ -316,7 +316,7 @@ Public Class FrmQuittungen
     ''' <summary>
     ''' Closes the modal dialog with Cancel without printing.
     ''' </summary>
-    Private Sub BtnCancel_Click_1(sender As Object, e As EventArgs) Handles btnCancel.Click
+    Private Sub BtnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.DialogResult = DialogResult.Cancel
     End Sub
 

@@ -268,7 +268,7 @@ Public Class FrmStarter
         End If
     End Sub
 
-    Private Sub FrmStarter_Load(sender As Object, e As EventArgs) Handles MyBase.FormClosing
+    Private Sub FrmStarter_FormClosing(sender As Object, e As EventArgs) Handles MyBase.FormClosing
 
     End Sub
 
@@ -276,7 +276,7 @@ Public Class FrmStarter
     ''' Asks about unsaved data before closing. The flag is hidden first, so OnClosed does not ask a
     ''' second time.
     ''' </summary>
-    Private Sub TsmProgrammBeenden_Click(sender As Object, e As EventArgs) Handles TsmStarterBeenden.Click
+    Private Sub TsmStarterBeenden_Click(sender As Object, e As EventArgs) Handles TsmStarterBeenden.Click
         If TtsslDataChanged.Visible = True Then
             TtsslDataChanged.Visible = False
             If MessageBox.Show("Geänderte Daten sind noch nicht gespeichert!",

@@ -168,7 +168,7 @@ Public Class frmStarterbearbeiten
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub CmbStartnr_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbStartnr.TextChanged
+    Private Sub CmbStartnr_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbStartnr.TextChanged
         ' Val reads the leading number, so " 12" gives 12, "3a" gives 3 and "abc" gives 0; a number
         ' past the Integer range is rounded as a Double. Setting Text raises TextChanged once more,
         ' and that second pass finds the text unchanged.

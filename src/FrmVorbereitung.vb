@@ -160,7 +160,7 @@ Public Class FrmVorbereitung
     End Sub
 
     '############# ListMannschaften.Click. #################################
-    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListMannschaften.SelectedIndexChanged
+    Private Sub ListMannschaften_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListMannschaften.SelectedIndexChanged
         ' A second handler on the team list's SelectedIndexChanged. It sets the same label and
         ' flags the data as changed.
         LblMannschaften.Text = ListMannschaften.SelectedItem.ToString()
@@ -447,11 +447,11 @@ Public Class FrmVorbereitung
         Rechenbuero = TxtRechenbuero.Text
     End Sub
     ''' <summary>
-    ''' Despite its name it runs on LostFocus. Dots become commas before CDbl, so under a
-    ''' comma-decimal culture such as German "12.50" reads as 12.5. CInt then rounds half to even,
-    ''' giving 12, and Str shows " 12" with a leading space.
+    ''' Dots become commas before CDbl, so under a comma-decimal culture such as German "12.50"
+    ''' reads as 12.5. CInt then rounds half to even, giving 12, and Str shows " 12" with a leading
+    ''' space.
     ''' </summary>
-    Private Sub TxtStartGeld_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtStartGeld.LostFocus
+    Private Sub TxtStartGeld_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtStartGeld.LostFocus
         Try
             TxtStartGeld.Text = TxtStartGeld.Text.Replace(".", ",")
             Dim myNumVal As Double = CDbl(TxtStartGeld.Text)
