@@ -130,7 +130,7 @@ Public Class FrmKehrkarten
 
         ' Vertical stretch: 55 / 34 times the constant is about 2.28, so the grid height is about
         ' 2.28 times the client height.
-        Me.myYFaktor = CDbl(Me.myGridZeilen) / CDbl(Me.myGridSpalten) * 1.4095238095238096
+        Me.myYFaktor = Me.myGridZeilen / Me.myGridSpalten * 1.4095238095238096
 
         ' The grid follows the form's client area, so resizing the dialog changes the size of
         ' everything drawn.
@@ -139,8 +139,8 @@ Public Class FrmKehrkarten
         Me.myHoehe = Me.ClientSize.Height * Me.myYFaktor
         ' Worked example with the designer's 800 by 482 client area: 800 / 34 = 23.5, which rounds
         ' to 24; 482 * 2.28 ≈ 1099, and 1099 / 55 ≈ 20, giving cells of 24 by 20.
-        Me.myGridSize.Width = CInt(Me.myBreite / CDbl(Me.myGridSpalten))
-        Me.myGridSize.Height = CInt(Me.myHoehe / CDbl(Me.myGridZeilen))
+        Me.myGridSize.Width = CInt(Me.myBreite / Me.myGridSpalten)
+        Me.myGridSize.Height = CInt(Me.myHoehe / Me.myGridZeilen)
         Me.myRand_X = 50
         ' Top margin of two cell heights, which is 40 units in the example.
         Me.myRand_Y = myGridSize.Height * 2
@@ -157,18 +157,14 @@ Public Class FrmKehrkarten
         ' entry. It must parse as an integer, and a failure here throws before the Try below, so
         ' its message box does not report it.
         Dim AnzahlRunden As Integer = CInt(mySpiegel(0).Substring(2))
-        ' Only the last character of the plan name is read as the starter count, so '8auf3' gives
-        ' 3.
-        Dim AnzahlStarter As Integer = CInt(Globales.Spielplan.Substring(Globales.Spielplan.Length - 1))
-        Dim G2 As Integer = AnzahlStarter * AnzahlRunden
+        ' Only the last character of the plan name is read as the lane count, so '8auf3' gives 3.
+        Dim BahnenProRunde As Integer = CInt(Globales.Spielplan.Substring(Globales.Spielplan.Length - 1))
         Dim i As Single
         Dim thisDurchgang As Integer
         Dim myKK As String
         Dim bb As Integer
 
-        Dim KkRunde As Integer
         Dim BahnenStartY As Integer
-        Dim Vers As String
         Dim ISolidBrush1 As SolidBrush = New SolidBrush(Color.Red)
         Dim VonNr As Integer
         Dim startMySpiegel As Integer = 0
@@ -177,17 +173,12 @@ Public Class FrmKehrkarten
         ' round loop.
         Dim RunItAusgl As Integer = 4
 
-        Dim myArrSpieler As String, myArrSpielerNr As String
-        Dim myArrGegner, myArrGegnerNr As String
+        Dim myArrSpieler As String
+        Dim myArrGegner As String
         Dim myArrEintrag As String
         Dim myBahnenum As String
         '
 
-        myArrSpieler = mySpiegel(startMySpiegel + 1)
-        myArrSpielerNr = mySpiegel(startMySpiegel + 2)
-        myArrGegnerNr = mySpiegel(startMySpiegel + 3)
-        Vers = Globales.GetVerein4StarterNr(myArrSpielerNr)
-        Dim Deckelbruch As Single = CInt(myRand_Y + (myGridSize.Height * 14))
         Dim KKbaumoffset, KKyoffset As Integer
 
         Dim LineKKraderY As Integer
@@ -459,7 +450,6 @@ Public Class FrmKehrkarten
             ' OKflag ends the inner search once this round's block for the team has been drawn, or
             ' once an 'x' entry is met.
             Dim OKflag As Boolean = False
-            Dim myTextLine = 0
             ' For each round, the Do loop walks match blocks from startMySpiegel until one names
             ' the card's team.
             For thisDurchgang = 1 To AnzahlRunden
@@ -500,7 +490,6 @@ Public Class FrmKehrkarten
                             BahnenStartY = LineKKraderY + (3 + thisDurchgang) * myGridSize_Height + CInt(myGridSize_Height * 0.25)
                             myArrGegner = mySpiegel(startMySpiegel + 2)
                             myKK = Globales.GetVerein4StarterNr(myArrGegner)
-                            myKK = Globales.GetVerein4StarterNr(myArrGegner)
                             g.DrawString(myBahnenum, Kehrenfont, Brushes.Black, myRand_X + (myGridSize_Width) * 0, BahnenStartY)
 
                             g.DrawString(myArrGegner, Kehrenfont, Brushes.Black, myRand_X + (myGridSize_Width) * (1), BahnenStartY)
@@ -520,7 +509,6 @@ Public Class FrmKehrkarten
                             g.DrawString(myBahnenum, Kehrenfont, Brushes.Black, myRand_X + (myGridSize_Width) * 0, BahnenStartY)
                             g.DrawString(myArrGegner, Kehrenfont, Brushes.Black, myRand_X + (myGridSize_Width) * (1), BahnenStartY)
                             g.DrawString(myArrGegner, Kehrenfont, Brushes.Black, myRand_X + (myGridSize_Width) * 2, BahnenStartY)
-                            myKK = Globales.GetVerein4StarterNr(myArrGegner)
                             g.DrawString(myKK, Kehrenfont, Brushes.Black, myRand_X + (myGridSize_Width) * (24), BahnenStartY)
                             OKflag = True
 
@@ -580,9 +568,9 @@ Public Class FrmKehrkarten
 
                     End If
                 Loop Until OKflag = True
-                ' Each round spans RunItAusgl * AnzahlStarter entries. For '8auf3' that is 7 * 3 =
+                ' Each round spans RunItAusgl * BahnenProRunde entries. For '8auf3' that is 7 * 3 =
                 ' 21, so round 2 begins at index 21.
-                startMySpiegel = RunItAusgl * AnzahlStarter * thisDurchgang
+                startMySpiegel = RunItAusgl * BahnenProRunde * thisDurchgang
             Next
 
             ' Footer under the frame: organiser and file tag on the left at rows AnzahlRunden + 4
@@ -610,7 +598,6 @@ Public Class FrmKehrkarten
                 ' The logo is 26 units wide and keeps its aspect ratio: a 200 by 100 pixel image
                 ' gives h = 26 * 0.5 = 13.
                 h = w * (bmh / bmW)
-                Dim img = MyInhalt.Logo
                 ' The whole bitmap is scaled into the target rectangle at column 28.5, in the
                 ' card's header band.
                 g.DrawImage(MyInhalt.Logo, New RectangleF(CInt(myRand_X + (myGridSize_Width) * (28.5)), LineKKraderY + CInt(myGridSize_Height * 0.2), w, h), New RectangleF(0, 0, bmW, bmh), GraphicsUnit.Pixel)
@@ -620,10 +607,9 @@ Public Class FrmKehrkarten
             ' for the separator dots.
             ISolidBrush1.Color = Color.Red
 
-            Dim X1 = myRand_X
             ' Dotted separator below the card: small squares every half cell width across the grid
             ' width, every 12 units with 24-unit cells.
-            For i = X1 To myBreite - 1 Step myGridSize.Width / 2
+            For i = myRand_X To myBreite - 1 Step myGridSize.Width / 2
                 g.FillRectangle(ISolidBrush1, i, CInt(myRand_Y) + (LineKKraderY + myGridSize_Height * (AnzahlRunden + 5)), myGridLineWidth, myGridLineWidth)
             Next
         Next
@@ -674,34 +660,34 @@ Public Class FrmKehrkarten
             Dim corrValue As Single = Me.myGridLineWidth / 2 + Me.myRand_Y
             Dim LPosEnde As Single = Me.myBreite - Me.myRand_Y - 2 * Me.myGridLineWidth
 
-            Dim myfarbe As Integer
+            Dim X_Zaehl As Integer
 
             ' With DebugFlag set, cell indices from 0 to 50 are written along the top and left
             ' edges as reference marks.
             If Me.DebugFlag Then
 
-                myfarbe = 0
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue)
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (myfarbe * Me.myGridSize.Height))
-                myfarbe = 10
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue + (myfarbe * GrSizeWd), corrValue)
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (myfarbe * Me.myGridSize.Height))
+                X_Zaehl = 0
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue)
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (X_Zaehl * Me.myGridSize.Height))
+                X_Zaehl = 10
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue + (X_Zaehl * GrSizeWd), corrValue)
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (X_Zaehl * Me.myGridSize.Height))
 
-                myfarbe = 20
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue + (myfarbe * GrSizeWd), corrValue)
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (myfarbe * Me.myGridSize.Height))
+                X_Zaehl = 20
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue + (X_Zaehl * GrSizeWd), corrValue)
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (X_Zaehl * Me.myGridSize.Height))
 
-                myfarbe = 20
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue + (myfarbe * GrSizeWd), corrValue)
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (myfarbe * Me.myGridSize.Height))
-                myfarbe = 30
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue + (myfarbe * GrSizeWd), corrValue)
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (myfarbe * Me.myGridSize.Height))
-                myfarbe = 37
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue + (myfarbe * GrSizeWd), corrValue)
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (myfarbe * Me.myGridSize.Height))
-                myfarbe = 50
-                g.DrawString(myfarbe.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (myfarbe * Me.myGridSize.Height))
+                X_Zaehl = 20
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue + (X_Zaehl * GrSizeWd), corrValue)
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (X_Zaehl * Me.myGridSize.Height))
+                X_Zaehl = 30
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue + (X_Zaehl * GrSizeWd), corrValue)
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (X_Zaehl * Me.myGridSize.Height))
+                X_Zaehl = 37
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue + (X_Zaehl * GrSizeWd), corrValue)
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (X_Zaehl * Me.myGridSize.Height))
+                X_Zaehl = 50
+                g.DrawString(X_Zaehl.ToString(), Kehrenfont, Brushes.Black, corrValue, corrValue + (X_Zaehl * Me.myGridSize.Height))
 
             End If
 

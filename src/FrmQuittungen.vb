@@ -166,15 +166,14 @@ Public Class FrmQuittungen
             g.DrawString(".........................., den " & Today, myfont14, Brushes.Black, myRand_X + x2, myRand_Y + CInt(y2 * (11)))
             ' Bild laden
             If MyInhalt.Logo IsNot Nothing Then
-                ' origHeight holds the width and origWidth the height; the logo is scaled to a
-                ' fixed 70-pixel width keeping its proportions, e.g. a 140 x 100 image gets
-                ' newHeight = 70 * (100 / 140) = 50, and the source rectangle covers the whole
-                ' image.
-                Dim origHeight As Integer = MyInhalt.Logo.Width
-                Dim origWidth As Integer = MyInhalt.Logo.Height
+                ' The logo is scaled to a fixed 70-pixel width keeping its proportions, e.g. a 140
+                ' x 100 image gets newHeight = 70 * (100 / 140) = 50, and the source rectangle
+                ' covers the whole image.
+                Dim origWidth As Integer = MyInhalt.Logo.Width
+                Dim origHeight As Integer = MyInhalt.Logo.Height
                 Const newWidth As Integer = 70
-                Dim newHeight As Integer = newWidth * (origWidth / origHeight)
-                g.DrawImage(MyInhalt.Logo, New RectangleF(myRand_X + CInt(x2 * 28.5), myRand_Y + y2 * (7), newWidth, newHeight), New RectangleF(0, 0, origHeight, origWidth), GraphicsUnit.Pixel)
+                Dim newHeight As Integer = newWidth * (origHeight / origWidth)
+                g.DrawImage(MyInhalt.Logo, New RectangleF(myRand_X + CInt(x2 * 28.5), myRand_Y + y2 * (7), newWidth, newHeight), New RectangleF(0, 0, origWidth, origHeight), GraphicsUnit.Pixel)
             End If
 
             Dim Xneu As Single

@@ -91,14 +91,14 @@ Public Class FrmBahnkarten
     ''' </summary>
     Private Sub MyPrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles MyPrintDocument.PrintPage
         Dim SpielBahn As String
-        Dim Nachbar As String
-        Dim Leichensammler As String
+        Dim StartNrLinks As String
+        Dim StartNrRechts As String
         Dim ltr As Integer
         Dim Gesamt As Integer
-        Dim gs As Integer
-        Dim temp As Integer
-        Dim V_Leiche As String = ""
-        Dim V_Nachbar As String = ""
+        Dim Spiel As Integer
+        Dim Bahn As Integer
+        Dim VereinRechts As String = ""
+        Dim VereinLinks As String = ""
 
         Me.DoubleBuffered = True
         Me.SetStyle(ControlStyles.ResizeRedraw, True)
@@ -164,12 +164,10 @@ Public Class FrmBahnkarten
 
         Gesamt = MySpiegel(0).Substring(2)
 
-        ' gs is the game and temp the lane of the page's first card; both advance as cards are
+        ' Spiel is the game and Bahn the lane of the page's first card; both advance as cards are
         ' drawn.
-        gs = MyInhalt.PrintvonSpiel
-        temp = MyInhalt.PrintvonBahn
-
-        V_Leiche = MySpiegel(gs + 3)
+        Spiel = MyInhalt.PrintvonSpiel
+        Bahn = MyInhalt.PrintvonBahn
 
         ' Any exception while drawing is shown in a message box. Whatever was drawn before it
         ' stays on the page, and the page labels below are then not updated.
@@ -179,10 +177,10 @@ Public Class FrmBahnkarten
             ' ++++++++++++++++++++++++++++++++++++++
             For sk As Integer = 1 To 4  'Globales.AnzahlBahnen
                 ' Lookup key: for example, game 2 lane 3 gives "S2B3".
-                SpielBahn = "S" & gs.ToString & "B" & temp.ToString
+                SpielBahn = "S" & Spiel.ToString & "B" & Bahn.ToString
 
                 ' For game 1 lane 1, position 0 is used directly instead of being searched.
-                If gs = 1 And temp = 1 Then
+                If Spiel = 1 And Bahn = 1 Then
                     ltr = 0
                 Else
                     ltr = FindPos(MySpiegel, SpielBahn)
@@ -241,34 +239,34 @@ Public Class FrmBahnkarten
                     G.DrawLine(myStrichPen, MyRand_X + (MyGridSize.Width * 16), akt_Pos + (gridsize_y * 0), MyRand_X + (MyGridSize.Width * 16), akt_Pos + (gridsize_y * 7))
 
                     ' Hier müssen ggf. die Vereine ausgefeilt werden, wer wo spielt
-                    Nachbar = MySpiegel(ltr + 1)
+                    StartNrLinks = MySpiegel(ltr + 1)
                     ' The entry right after the key is printed on the left half and the one after
                     ' that on the right half, each followed by its GetVerein4StarterNr result.
-                    Leichensammler = MySpiegel(ltr + 2)
+                    StartNrRechts = MySpiegel(ltr + 2)
 
-                    V_Leiche = GetVerein4StarterNr(Leichensammler)
-                    V_Nachbar = GetVerein4StarterNr(Nachbar)
+                    VereinRechts = GetVerein4StarterNr(StartNrRechts)
+                    VereinLinks = GetVerein4StarterNr(StartNrLinks)
 
                     ' 1. Zeile oben links 
-                    G.DrawString(Nachbar & "  " & V_Nachbar, myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 0.5)), CInt(akt_Pos + (gridsize_y * 0.25)))
+                    G.DrawString(StartNrLinks & "  " & VereinLinks, myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 0.5)), CInt(akt_Pos + (gridsize_y * 0.25)))
                     ' 1. Zeile oben rechts
-                    G.DrawString(Leichensammler & "  " & V_Leiche, myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 8.5)), CInt(akt_Pos + gridsize_y * 0.25))
+                    G.DrawString(StartNrRechts & "  " & VereinRechts, myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 8.5)), CInt(akt_Pos + gridsize_y * 0.25))
                     ' Die Move-Koordinaten beziehen sich auf den Rand
                     ' 8 Zeile ... Seite links
                     G.DrawString("linke Seite Anspieler und Schreiber", myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 0.5)), CInt(akt_Pos + (gridsize_y * 7.25)))
                     ' Linke und Rechte Unterschriftszeile
-                    G.DrawString("Unterschrift von " & V_Leiche, myFontTextTiny, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 0.5)), akt_Pos + CInt(gridsize_y * 6.25))
+                    G.DrawString("Unterschrift von " & VereinRechts, myFontTextTiny, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 0.5)), akt_Pos + CInt(gridsize_y * 6.25))
                     ' Each signature label names the opposite half's entry: the left line carries
-                    ' V_Leiche and the right line V_Nachbar.
-                    G.DrawString("Unterschrift von " & V_Nachbar, myFontTextTiny, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 8.5)), akt_Pos + CInt(gridsize_y * 6.25))
+                    ' VereinRechts and the right line VereinLinks.
+                    G.DrawString("Unterschrift von " & VereinLinks, myFontTextTiny, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 8.5)), akt_Pos + CInt(gridsize_y * 6.25))
                     ' Die Move-Koordinaten beziehen sich auf den Rand
                     ' 8 Zeile ... Seite rechts
                     G.DrawString(Programmversion, myFontTextSmall, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 14)), akt_Pos + CInt(gridsize_y * 7.25))
                     ' Organiser and file code sit at row 8.5, just below the 8.25-row frame.
                     G.DrawString(Veranstalter & "  " & DateiKuerzel, myFontTextTiny, Brushes.Black, CInt(MyRand_X), CInt(akt_Pos + (gridsize_y * 8.5)))
                     ' Spiel - Bahn
-                    G.DrawString("Spiel  " & gs.ToString, myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 16)), CInt(akt_Pos + (gridsize_y * 0.25)))
-                    G.DrawString("Bahn  " & temp.ToString, myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 16)), CInt(akt_Pos + (gridsize_y * 1.25)))
+                    G.DrawString("Spiel  " & Spiel.ToString, myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 16)), CInt(akt_Pos + (gridsize_y * 0.25)))
+                    G.DrawString("Bahn  " & Bahn.ToString, myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 16)), CInt(akt_Pos + (gridsize_y * 1.25)))
                     ' Zeile Gesamt
                     G.DrawString("Gesamt", myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 6)), CInt(akt_Pos + (gridsize_y * 1.25)))
                     G.DrawString("Gesamt", myFontText, Brushes.Black, CInt(MyRand_X + (MyGridSize.Width * 14)), CInt(akt_Pos + (gridsize_y * 1.25)))
@@ -314,14 +312,14 @@ Public Class FrmBahnkarten
                         G.FillRectangle(redbrush, x, akt_Pos + (gridsize_y * 9), MyGridLineWidth, MyGridLineWidth)
                     Next x
                     ' Ist eine Bahn erreicht, wird weitergeschaltet
-                    If temp = Globales.AnzahlBahnen Then
+                    If Bahn = Globales.AnzahlBahnen Then
                         ' After the last lane, the next card starts at lane 1 of the following
                         ' game. With 6 lanes, a page starting at game 2 lane 5 shows S2B5, S2B6,
                         ' S3B1 and S3B2.
-                        temp = 1
-                        gs = gs + 1
+                        Bahn = 1
+                        Spiel = Spiel + 1
                     Else
-                        temp = temp + 1
+                        Bahn = Bahn + 1
                     End If
                 Else
                     ' Setting the loop variable to 4 makes Next end the loop, so the remaining
