@@ -187,8 +187,6 @@ Public Class FrmMain
     ''' </summary>
     Private Sub TurnierSpeichernMain()
         Try
-            Dim sf As New SaveFileDialog()
-
             With PubTurnier
                 .MyAnzahlMannschaften = CInt(FrmVorbereitung.LblMannschaften.Text)
                 .MyAnzahlBahnen = CInt(FrmVorbereitung.LblBahnen.Text)
@@ -203,8 +201,7 @@ Public Class FrmMain
                 .MyRechenbuero = FrmVorbereitung.TxtRechenbuero.Text
                 .MyDateiKuerzel = FrmVorbereitung.TxtDateiKuerzel.Text
                 .MyLogoFileName = LogoFileName
-                Dim sft As String = Data_file_path + .MyDateiKuerzel + ".turxml"
-                PubTurnier.XMLSerialize(sft)
+                PubTurnier.XMLSerialize(Data_file_path + .MyDateiKuerzel + ".turxml")
 
             End With
             ' After saving, scoring and evaluation are switched off, the loaded starter set is
@@ -356,7 +353,7 @@ Public Class FrmMain
     Private Sub TsmBahnkartenDrucken_Click(sender As Object, e As EventArgs) Handles TsmBahnkartenDrucken.Click
         Try
             Dim inhalt As New ClassBahnPrint
-            Dim kkdialog As New FrmBahnkarten
+            Dim bkdialog As New FrmBahnkarten
 
             Dim SpieleProBahn As Integer = CInt(GetSpiegel(Spielplan)(0).Substring(2))
             Dim PrintAnzahlSpiele As Integer = SpieleProBahn * AnzahlBahnen
@@ -378,14 +375,14 @@ Public Class FrmMain
                 inhalt.PrintvonSpiel = s1(x - 1)
                 inhalt.PrintvonBahn = s2(x - 1)
                 inhalt.PrintSeitenNr = x
-                Dim res = kkdialog.DialogDarstellen(inhalt)
+                Dim res = bkdialog.DialogDarstellen(inhalt)
 
                 If res = DialogResult.Cancel Then
-                    kkdialog.Dispose()
+                    bkdialog.Dispose()
                     Exit Sub
                 End If
             Next
-            kkdialog.Dispose()
+            bkdialog.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
