@@ -82,9 +82,6 @@ Public Class Bwertungs_logik
         ''' </summary>
         Public Sub XMLclose(ByVal Dateiname As String)
 
-            Dim SerializerObj As New System.Xml.Serialization.XmlSerializer(GetType(Bewertung_Gesamt))
-
-
             Dim WriteFileStream As New System.IO.StreamWriter(Dateiname)
 
             WriteFileStream.Flush()
@@ -278,9 +275,7 @@ Public Class Bewertung_Gesamt
 
         Me.Add(myBW)
 
-        Dim ReturnValue As Boolean = True
-
-        Return ReturnValue
+        Return True
     End Function
 
     'Neu 07.07.08 
@@ -384,9 +379,6 @@ Public Class Bewertung_Gesamt
     ''' Opens and closes the file without writing anything, which leaves it empty.
     ''' </summary>
     Public Sub XMLclose(ByVal Dateiname As String)
-
-        Dim SerializerObj As New System.Xml.Serialization.XmlSerializer(GetType(Bewertung_Gesamt))
-
 
         Dim WriteFileStream As New System.IO.StreamWriter(Dateiname)
 

@@ -38,7 +38,6 @@ Public Class StarterDaten
 		mySchuetze1 = Schuetze1
         	mySchuetze2 = Schuetze2
 	        mySchuetze3 = Schuetze3
-        	mySchuetze3 = Schuetze3
 	        mySchuetze4 = Schuetze4
 	End Sub
 
@@ -266,8 +265,6 @@ Public Class StarterGesamt
     ''' </summary>
     Public Overloads Sub XMLclose(ByVal Dateiname As String)
 
-        Dim myXMLSerializer As XmlSerializer = New XmlSerializer(GetType(StarterGesamt))
-
         Dim myStreamWriter As StreamWriter = New StreamWriter(Dateiname)
 
         myStreamWriter.Flush()
@@ -287,13 +284,11 @@ Public Class StarterGesamt
 
         ' Neuen StreamReader erstellen
         Dim myStreamReader As StreamReader = New StreamReader(Dateiname)
-        Dim myTurnier As StarterGesamt
 
         ' Prueft auf Fehler
         Dim myStarterGesamt As StarterGesamt = New StarterGesamt
         Try
-            myTurnier = CType(myXMLSerializer.Deserialize(myStreamReader), StarterGesamt)
-            Return myTurnier
+            Return CType(myXMLSerializer.Deserialize(myStreamReader), StarterGesamt)
         Catch exep As Exception
             ' Fehler bei XML:
             MsgBox(exep.Message, MsgBoxStyle.Critical, "Fehler in XML-Datei")

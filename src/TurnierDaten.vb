@@ -33,7 +33,7 @@ Public Class TurnierDaten
 
 #End Region
 
-#Region " Concstructor "
+#Region " Constructor "
     Public Sub New()
 		MyBase.New()
 	End Sub
@@ -62,9 +62,6 @@ Public Class TurnierDaten
 
     Public Shared Sub XMLclose(ByVal Dateiname As String)
         Try
-            Dim myXMLSerializer As XmlSerializer = _
-                  New XmlSerializer(GetType(TurnierDaten))
-
             ' Creating the writer creates or truncates the file, so the file is left empty.
             Dim myStreamWriter As StreamWriter = New StreamWriter(Dateiname)
 
@@ -85,11 +82,8 @@ Public Class TurnierDaten
 
             ' Neuen StreamReader erstellen
             Using myStreamReader As StreamReader = New StreamReader(Dateiname)
-                Dim myTurnier As TurnierDaten
-
                 ' Prueft auf Fehler
-                myTurnier = CType(myXMLSerializer.Deserialize(myStreamReader), TurnierDaten)
-                Return myTurnier
+                Return CType(myXMLSerializer.Deserialize(myStreamReader), TurnierDaten)
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Dateiname & " Fehler bei Xml lesen! ")
