@@ -31,7 +31,7 @@ Public Class FrmBewertungBearbeiten
 
                 Dim AnzSpieleProRunde As Integer = AnzahlMannschaften
                 Dim AnzBahnen As Integer = AnzahlBahnen
-                Dim locAnzStarter As Integer
+                Dim locAnzSpiele As Integer
 
                 ' now filling the startnumbers
                 Dim SearchSpiegel = GetStarterBySpiegel(Globales.Spielplan, "1", "1")
@@ -39,9 +39,9 @@ Public Class FrmBewertungBearbeiten
                 ' yields a string for game 1, lane 1, the count is read instead from characters 2
                 ' and 3 of its fifth comma field, which GetStarterBySpiegel fills from element 0
                 ' of the table.
-                locAnzStarter = AnzSpieleProRunde
+                locAnzSpiele = AnzSpieleProRunde
                 If (SearchSpiegel IsNot Nothing) Then
-                    locAnzStarter = CInt(SearchSpiegel.Split(",")(4).Substring(2, 2))
+                    locAnzSpiele = CInt(SearchSpiegel.Split(",")(4).Substring(2, 2))
                 End If
 
                 ' ComboBox mit Spielnummer füllen
@@ -52,11 +52,10 @@ Public Class FrmBewertungBearbeiten
                 ' throws, and the Catch shows the message.
                 Dim seekindex As Integer = Globales.Spielplan.IndexOf("auf")
                 Dim Spiele = CInt(Globales.Spielplan.Substring(0, seekindex))
-                SearchSpiegel = Globales.Spielplan.Substring(seekindex + 3)
                 AnzBahnen = CInt(Globales.Spielplan.Substring(seekindex + 3))
                 ' Str adds a leading space to positive numbers, so the items read " 1", " 2" and
                 ' so on. CInt and Val later accept that space.
-                For iSpiele As Integer = 0 To locAnzStarter - 1
+                For iSpiele As Integer = 0 To locAnzSpiele - 1
                     cmBSpielnr.Items.Add(Str(iSpiele + 1))
                 Next
                 ' Clearing the text leaves no game preselected, so the lookup in Neubewerten waits
@@ -77,7 +76,6 @@ Public Class FrmBewertungBearbeiten
                 ' TxtStBer boxes keep "0" until a points box is left.
                 TxtSpielPunkteRechts.Text = Nothing
                 TxtStockPunkteRechts.Text = Nothing
-                TxtSpielPunkteLinks.Text = Nothing
                 TxtSpielPunkteLinks.Text = Nothing
                 TxtStockPunkteLinks.Text = Nothing
                 TxtSpielstrafenLinks.Text = Nothing
@@ -149,7 +147,6 @@ Public Class FrmBewertungBearbeiten
                 ' the stored points again; for example, stored 12 to 9 with -1 and 0 gives 3 and 0.
                 TxtStBerRechts.Text = TxtStockPunkteRechts.Text
                 TxtStBerLinks.Text = TxtStockPunkteLinks.Text
-                TxtStBerRechts.Text = TxtStockPunkteRechts.Text
                 Call CalcSpielPunkte()
                 TxtSpielstrafenLinks.Text = (CInt(TxtSpielPunkteLinks.Text) - locBW_select.SpielPunkteLinks).ToString
                 TxtSpielstrafenRechts.Text = (CInt(TxtSpielPunkteRechts.Text) - locBW_select.SpielPunkteRechts).ToString
@@ -339,8 +336,7 @@ Public Class FrmBewertungBearbeiten
                         End If
                         ' SucheSpielundBahn and Get_BW receive the raw combo texts, including any
                         ' leading space from Str.
-                        Dim SearchObj = FrmBewertung.SucheSpielundBahn(cmBSpielnr.Text, cmbBahnNr.Text)
-                        If SearchObj = True Then
+                        If FrmBewertung.SucheSpielundBahn(cmBSpielnr.Text, cmbBahnNr.Text) Then
                             ' An existing result cannot be saved again from the new-entry dialog;
                             ' corrections go through Bearbeiten.
                             btnOK.Enabled = False
@@ -354,8 +350,7 @@ Public Class FrmBewertungBearbeiten
 
                             TxtSpielstrafenLinks.Text = Nothing
                             TxtSpielstrafenRechts.Text = Nothing
-                            Dim locBW As BW_Daten = FrmBewertung.Get_BW(cmBSpielnr.Text, cmbBahnNr.Text)
-                            DatenInMaske(locBW)
+                            DatenInMaske(FrmBewertung.Get_BW(cmBSpielnr.Text, cmbBahnNr.Text))
 
                         End If
                     End If
@@ -395,79 +390,78 @@ Public Class FrmBewertungBearbeiten
     ''' and 0 are joined.
     ''' </summary>
     Private Function GetStarterBySpiegel(Spielplan As String, Spielnr As String, BahnNr As String) As String
-        Dim Spiegel As String = "Spiegel_" & Spielplan
         Dim SpiegelArray() As String
-        Dim myspielnr As Integer
+        Dim Basis As Integer
 
         Select Case Spielplan
             ' With one lane, BahnNr is not used. For game 3 the base is 9, so slots 9, 10, 11, 8
             ' and 0 are read.
             Case "2auf1"
 
-                myspielnr = (CInt(Spielnr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_2auf1(myspielnr), ",", Spiegel_2auf1(myspielnr + 1), ",", Spiegel_2auf1(myspielnr + 2), ",", Spiegel_2auf1(myspielnr - 1), ",", Spiegel_2auf1(0)}
+                Basis = (CInt(Spielnr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_2auf1(Basis), ",", Spiegel_2auf1(Basis + 1), ",", Spiegel_2auf1(Basis + 2), ",", Spiegel_2auf1(Basis - 1), ",", Spiegel_2auf1(0)}
 
             Case "3auf1"
-                myspielnr = (CInt(Spielnr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_3auf1(myspielnr), ",", Spiegel_3auf1(myspielnr + 1), ",", Spiegel_3auf1(myspielnr + 2), ",", Spiegel_3auf1(myspielnr - 1), ",", Spiegel_3auf1(0)}
+                Basis = (CInt(Spielnr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_3auf1(Basis), ",", Spiegel_3auf1(Basis + 1), ",", Spiegel_3auf1(Basis + 2), ",", Spiegel_3auf1(Basis - 1), ",", Spiegel_3auf1(0)}
 
             Case "4auf2"
-                myspielnr = (CInt(Spielnr) - 1) * 8 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_4auf2(myspielnr), ",", Spiegel_4auf2(myspielnr + 1), ",", Spiegel_4auf2(myspielnr + 2), ",", Spiegel_4auf2(myspielnr - 1), ",", Spiegel_4auf2(0)}
+                Basis = (CInt(Spielnr) - 1) * 8 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_4auf2(Basis), ",", Spiegel_4auf2(Basis + 1), ",", Spiegel_4auf2(Basis + 2), ",", Spiegel_4auf2(Basis - 1), ",", Spiegel_4auf2(0)}
 
             Case "5auf2"
-                myspielnr = (CInt(Spielnr) - 1) * 8 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_5auf2(myspielnr), ",", Spiegel_5auf2(myspielnr + 1), ",", Spiegel_5auf2(myspielnr + 2), ",", Spiegel_5auf2(myspielnr - 1), ",", Spiegel_5auf2(0)}
+                Basis = (CInt(Spielnr) - 1) * 8 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_5auf2(Basis), ",", Spiegel_5auf2(Basis + 1), ",", Spiegel_5auf2(Basis + 2), ",", Spiegel_5auf2(Basis - 1), ",", Spiegel_5auf2(0)}
 
             Case "6auf3"
-                myspielnr = (CInt(Spielnr) - 1) * 12 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_6auf3(myspielnr), ",", Spiegel_6auf3(myspielnr + 1), ",", Spiegel_6auf3(myspielnr + 2), ",", Spiegel_6auf3(myspielnr - 1), ",", Spiegel_6auf3(0)}
+                Basis = (CInt(Spielnr) - 1) * 12 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_6auf3(Basis), ",", Spiegel_6auf3(Basis + 1), ",", Spiegel_6auf3(Basis + 2), ",", Spiegel_6auf3(Basis - 1), ",", Spiegel_6auf3(0)}
 
             Case "7auf3"
-                myspielnr = (CInt(Spielnr) - 1) * 12 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_7auf3(myspielnr), ",", Spiegel_7auf3(myspielnr + 1), ",", Spiegel_7auf3(myspielnr + 2), ",", Spiegel_7auf3(myspielnr - 1), ",", Spiegel_7auf3(0)}
+                Basis = (CInt(Spielnr) - 1) * 12 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_7auf3(Basis), ",", Spiegel_7auf3(Basis + 1), ",", Spiegel_7auf3(Basis + 2), ",", Spiegel_7auf3(Basis - 1), ",", Spiegel_7auf3(0)}
 
             Case "8auf3"
-                myspielnr = (CInt(Spielnr) - 1) * 21 + (CInt(BahnNr) - 1) * 7 + 1
-                SpiegelArray = {Spiegel_8auf3(myspielnr), ",", Spiegel_8auf3(myspielnr + 1), ",", Spiegel_8auf3(myspielnr + 2), ",", Spiegel_8auf3(myspielnr + 3), ",", Spiegel_8auf3(0)}
+                Basis = (CInt(Spielnr) - 1) * 21 + (CInt(BahnNr) - 1) * 7 + 1
+                SpiegelArray = {Spiegel_8auf3(Basis), ",", Spiegel_8auf3(Basis + 1), ",", Spiegel_8auf3(Basis + 2), ",", Spiegel_8auf3(Basis + 3), ",", Spiegel_8auf3(0)}
 
             Case "8auf4"
-                myspielnr = (CInt(Spielnr) - 1) * 16 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_8auf4(myspielnr), ",", Spiegel_8auf4(myspielnr + 1), ",", Spiegel_8auf4(myspielnr + 2), ",", Spiegel_8auf4(myspielnr - 1), ",", Spiegel_8auf4(0)}
+                Basis = (CInt(Spielnr) - 1) * 16 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_8auf4(Basis), ",", Spiegel_8auf4(Basis + 1), ",", Spiegel_8auf4(Basis + 2), ",", Spiegel_8auf4(Basis - 1), ",", Spiegel_8auf4(0)}
 
             Case "9auf4"
-                myspielnr = (CInt(Spielnr) - 1) * 16 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_9auf4(myspielnr), ",", Spiegel_9auf4(myspielnr + 1), ",", Spiegel_9auf4(myspielnr + 2), ",", Spiegel_9auf4(myspielnr - 1), ",", Spiegel_9auf4(0)}
+                Basis = (CInt(Spielnr) - 1) * 16 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_9auf4(Basis), ",", Spiegel_9auf4(Basis + 1), ",", Spiegel_9auf4(Basis + 2), ",", Spiegel_9auf4(Basis - 1), ",", Spiegel_9auf4(0)}
 
             Case "10auf4"
                 ' Here there are five slots per lane and 20 per game. Game 1, lane 2 gives base 6
                 ' and reads slots 6, 7, 8, 9 and 0.
-                myspielnr = (CInt(Spielnr) - 1) * 20 + (CInt(BahnNr) - 1) * 5 + 1
-                SpiegelArray = {Spiegel_10auf4(myspielnr), ",", Spiegel_10auf4(myspielnr + 1), ",", Spiegel_10auf4(myspielnr + 2), ",", Spiegel_10auf4(myspielnr + 3), ",", Spiegel_10auf4(0)}
+                Basis = (CInt(Spielnr) - 1) * 20 + (CInt(BahnNr) - 1) * 5 + 1
+                SpiegelArray = {Spiegel_10auf4(Basis), ",", Spiegel_10auf4(Basis + 1), ",", Spiegel_10auf4(Basis + 2), ",", Spiegel_10auf4(Basis + 3), ",", Spiegel_10auf4(0)}
 
             Case "10auf5"
-                myspielnr = (CInt(Spielnr) - 1) * 20 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_10auf5(myspielnr), ",", Spiegel_10auf5(myspielnr + 1), ",", Spiegel_10auf5(myspielnr + 2), ",", Spiegel_10auf5(myspielnr - 1), ",", Spiegel_10auf5(0)}
+                Basis = (CInt(Spielnr) - 1) * 20 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_10auf5(Basis), ",", Spiegel_10auf5(Basis + 1), ",", Spiegel_10auf5(Basis + 2), ",", Spiegel_10auf5(Basis - 1), ",", Spiegel_10auf5(0)}
 
             Case "11auf5"
-                myspielnr = (CInt(Spielnr) - 1) * 20 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_11auf5(myspielnr), ",", Spiegel_11auf5(myspielnr + 1), ",", Spiegel_11auf5(myspielnr + 2), ",", Spiegel_11auf5(myspielnr - 1), ",", Spiegel_11auf5(0)}
+                Basis = (CInt(Spielnr) - 1) * 20 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_11auf5(Basis), ",", Spiegel_11auf5(Basis + 1), ",", Spiegel_11auf5(Basis + 2), ",", Spiegel_11auf5(Basis - 1), ",", Spiegel_11auf5(0)}
 
             Case "12auf6"
-                myspielnr = (CInt(Spielnr) - 1) * 24 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_12auf6(myspielnr), ",", Spiegel_12auf6(myspielnr + 1), ",", Spiegel_12auf6(myspielnr + 2), ",", Spiegel_12auf6(myspielnr - 1), ",", Spiegel_12auf6(0)}
+                Basis = (CInt(Spielnr) - 1) * 24 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_12auf6(Basis), ",", Spiegel_12auf6(Basis + 1), ",", Spiegel_12auf6(Basis + 2), ",", Spiegel_12auf6(Basis - 1), ",", Spiegel_12auf6(0)}
 
             Case "13auf6"
-                myspielnr = (CInt(Spielnr) - 1) * 24 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_13auf6(myspielnr), ",", Spiegel_13auf6(myspielnr + 1), ",", Spiegel_13auf6(myspielnr + 2), ",", Spiegel_13auf6(myspielnr - 1), ",", Spiegel_13auf6(0)}
+                Basis = (CInt(Spielnr) - 1) * 24 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_13auf6(Basis), ",", Spiegel_13auf6(Basis + 1), ",", Spiegel_13auf6(Basis + 2), ",", Spiegel_13auf6(Basis - 1), ",", Spiegel_13auf6(0)}
 
             Case "14auf7"
-                myspielnr = (CInt(Spielnr) - 1) * 28 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_14auf7(myspielnr), ",", Spiegel_14auf7(myspielnr + 1), ",", Spiegel_14auf7(myspielnr + 2), ",", Spiegel_14auf7(myspielnr - 1), ",", Spiegel_14auf7(0)}
+                Basis = (CInt(Spielnr) - 1) * 28 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_14auf7(Basis), ",", Spiegel_14auf7(Basis + 1), ",", Spiegel_14auf7(Basis + 2), ",", Spiegel_14auf7(Basis - 1), ",", Spiegel_14auf7(0)}
 
             Case "15auf7"
-                myspielnr = (CInt(Spielnr) - 1) * 28 + (CInt(BahnNr) - 1) * 4 + 1
-                SpiegelArray = {Spiegel_15auf7(myspielnr), ",", Spiegel_15auf7(myspielnr + 1), ",", Spiegel_15auf7(myspielnr + 2), ",", Spiegel_15auf7(myspielnr - 1), ",", Spiegel_15auf7(0)}
+                Basis = (CInt(Spielnr) - 1) * 28 + (CInt(BahnNr) - 1) * 4 + 1
+                SpiegelArray = {Spiegel_15auf7(Basis), ",", Spiegel_15auf7(Basis + 1), ",", Spiegel_15auf7(Basis + 2), ",", Spiegel_15auf7(Basis - 1), ",", Spiegel_15auf7(0)}
 
             ' An unsupported plan writes a hint and returns Nothing. NeueBewertungen checks for
             ' Nothing; in Neubewerten the missing string leads into its Catch.
