@@ -76,10 +76,9 @@ Public Class FrmAuswertung
             LvwAuswertungsliste.Height = (10 + AnzahlMannschaften) * 13
             Me.Height = 200 + LvwAuswertungsliste.Height
             Me.Width = 80 + LvwAuswertungsliste.Width
-            Dim locSpalte As AW_SortierenNach = AW_SortierenNach.Rang
             ' Ranks by game points, then difference, then own stock points, then head-to-head,
             ' before the first full display.
-            locAuswertungsListe_Gesamt.Bubble_Okt22(locSpalte)
+            locAuswertungsListe_Gesamt.Bubble_Okt22(AW_SortierenNach.Rang)
             tssl1.Text = "Sortiert nach: 1.Spielpunkten, 2.Differenz, 3.Stockpunkten, 4.direkter Vergleich"
             ElementeDarstellen()
             LvwAuswertungsliste.EndUpdate()
@@ -89,7 +88,7 @@ Public Class FrmAuswertung
                 Dim imageBreite As Integer = ImageLogo.Width
                 Dim imageHoehe As Integer = ImageLogo.Height
                 PictureBoxLogo.Width = 65
-                Dim Verhaeltnis As Double = CDbl(imageHoehe) / CDbl(imageBreite)
+                Dim Verhaeltnis As Double = imageHoehe / imageBreite
                 PictureBoxLogo.Height = CInt(PictureBoxLogo.Width * Verhaeltnis)
                 PictureBoxLogo.SizeMode = PictureBoxSizeMode.StretchImage
                 PictureBoxLogo.Image = ImageLogo
@@ -138,8 +137,7 @@ Public Class FrmAuswertung
         Next
         ' Example: 40 own stock points against 25 gives a difference of 15; a negative value means
         ' more points were conceded than scored.
-        Dim locStockDifferenz As Int32 = Element.StockpunkteA - Element.StockpunkteB
-        Element.StockDifferenz = locStockDifferenz
+        Element.StockDifferenz = Element.StockpunkteA - Element.StockpunkteB
         locAuswertungsListe_Gesamt.Add(Element)
         ' Redraws the whole list after each added record, so the ListView always mirrors the
         ' collection.
@@ -153,13 +151,12 @@ Public Class FrmAuswertung
         If Spalte = AW_SortierenNach.Stockquote Then Spalte = AW_SortierenNach.StockDifferenz
         locAuswertungsListe_Gesamt.Bubble_Okt22(Spalte)
         ElementeDarstellen()
-        ' Val on the enum yields its number. Columns 1, 2, 4, 6 and 8 report a sort, while 3, 5 and 7
-        ' (district and the opponent values) report that the sort is unsupported. The status text
-        ' is only chosen after Bubble_Okt22 has already run.
-        Dim x As Double = Val(Spalte)
-        If x = 1 OrElse x = 2 OrElse x = 4 OrElse x = 6 OrElse x = 9 Then
+        ' Columns 1, 2, 4, 6 and 8 report a sort, while 3, 5 and 7 (district and the opponent
+        ' values) report that the sort is unsupported. The status text is only chosen after
+        ' Bubble_Okt22 has already run.
+        If Spalte = AW_SortierenNach.StartNr OrElse Spalte = AW_SortierenNach.Verein OrElse Spalte = AW_SortierenNach.SpielpunkteA OrElse Spalte = AW_SortierenNach.StockpunkteA OrElse Spalte = AW_SortierenNach.StockDifferenz Then
             tssl1.Text = "Sortiert nach " & Spalte.ToString
-        ElseIf x = 3 OrElse x = 5 OrElse x = 7 Then
+        ElseIf Spalte = AW_SortierenNach.Kreis OrElse Spalte = AW_SortierenNach.SpielpunkteB OrElse Spalte = AW_SortierenNach.StockpunkteB Then
             tssl1.Text = "Sortieren nach " & Spalte.ToString & " wird nicht unterstützt."
         Else
             tssl1.Text = "Sortiert nach Rang = 1. Spielpunkte; 2. Differenz Stockpunkte; 3. eigene Stockpunkte;4. direkter Vergleich"
