@@ -114,7 +114,7 @@ Public Class FrmBewertung
         Dim lvig As New ListViewItem(Element.SpielNr.ToString)
 
         ' The club column shows the clubs of both starters, left first, joined by " / ".
-        Strg = GetVerein4StarterNr((Element.StartNrLinks.ToString)) & " / " + GetVerein4StarterNr((Element.StartNrRechts.ToString))
+        Strg = GetVerein4StarterNr(Element.StartNrLinks.ToString) & " / " + GetVerein4StarterNr(Element.StartNrRechts.ToString)
         ' Example: 17 stock points left and 9 right give a difference of 8. A negative value means
         ' the right starter scored more.
         Differenz = Element.StockPunkteLinks - Element.StockPunkteRechts
@@ -270,7 +270,7 @@ Public Class FrmBewertung
             With LvwBewertungen
                 For Each ListItem As ListViewItem In .Items
                     With ListItem.SubItems
-                        Wert = .Item(3).Text : Wert = .Item(4).Text : Wert = .Item(5).Text : Wert = .Item(6).Text : Wert = .Item(SpalteToCalc).Text
+                        Wert = .Item(SpalteToCalc).Text
                         d += CInt(Wert)
                     End With
                 Next
@@ -313,7 +313,6 @@ Public Class FrmBewertung
     ''' </summary>
     Private Sub TsmBWL_Click(sender As Object, e As EventArgs) Handles tsmBWL.Click
         Dim Dlg As New OpenFileDialog With {.FileName = BW_FileName, .CheckFileExists = True, .CheckPathExists = True, .DefaultExt = "*.bwxml"}
-        Dim FN As String             'aktueller Dateiname (Kürzel)
 
         If FrmMain.Tag.ToString <> "" Then        'beim ladeen keine Datei geladen, dialog offen lassen 
             Dlg.FileName = FrmMain.Tag.ToString & ".bwxml"
@@ -326,8 +325,7 @@ Public Class FrmBewertung
             locBW_Gesamt = Bewertung_Gesamt.XmlDeserialize(Dlg.FileName)
             BewertungsElementeDarstellen()
             FrmMain.TsmAuswerten.Enabled = True
-            FN = BW_FileName
-            locBW_Gesamt.XMLSerialize(FN)
+            locBW_Gesamt.XMLSerialize(BW_FileName)
             Dlg = Nothing
         End If
     End Sub
@@ -401,7 +399,6 @@ Public Class FrmBewertung
     ''' </summary>
     Private Sub TsmNeue_Click(sender As Object, e As EventArgs) Handles tsmNeue.Click
         Dim BW As BW_Daten
-        Dim Lvi As New ListViewItem
         Do
             ' Initflag is set to True before every call to the edit form.
             Initflag = True
@@ -427,7 +424,6 @@ Public Class FrmBewertung
     ''' Closing the form triggers OnClosed, which restores the main form's menu item.
     ''' </summary>
     Private Sub TsmEnde_Click(sender As Object, e As EventArgs) Handles tsmEnde.Click
-        Dim Str As String = Data_file_path & DateiKuerzel & ".bwxml"
         Me.Close()
     End Sub
 End Class

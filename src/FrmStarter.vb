@@ -23,8 +23,7 @@ Public Class FrmStarter
                 Me.Close()
             Else
                 ' Starter_FileName already holds the folder (FrmMain sets it).
-                Dim Dateiname As String = Starter_FileName
-                locStarter_Gesamt.XMLSerialize(Dateiname)
+                locStarter_Gesamt.XMLSerialize(Starter_FileName)
             End If
         End If
         FrmMain.TsmStarter.Visible = True
@@ -62,7 +61,6 @@ Public Class FrmStarter
             ' This overrides the height set by ElementeDarstellen; with 10 teams it is 10 * 13 +
             ' 150 = 280 pixels.
             Me.Height = LvwStarter.Items.Count * 13 + 150
-            Dim wi = Me.Size.Width
             MyBase.Show()
         Catch ex As Exception
             MsgBox("noch kein Turnier geladen" & vbNewLine & ex.Message, MsgBoxStyle.Information, "Fehlende Daten")
@@ -106,7 +104,6 @@ Public Class FrmStarter
         ' Each column is set back to -2 so it fits the new content, and the Width read back is
         ' added to the total that becomes the form width.
         For Each Spalte As ColumnHeader In LvwStarter.Columns
-            Dim breite As Integer = Spalte.Width
             Spalte.Width = -2
             SpaltenBreite += Spalte.Width
         Next
@@ -160,9 +157,6 @@ Public Class FrmStarter
 
             .Add(Element.Schuetze3)
             .Add(Element.Schuetze4)
-            Dim SpaltenBreite = Element.Verein.Length + Element.Kreis.Length +
-                              Element.Schuetze1.Length + Element.Schuetze2.Length +
-                              Element.Schuetze3.Length + Element.Schuetze4.Length
         End With
 
         ' The Tag keeps a reference to the StarterDaten object so that the edit, delete and
@@ -230,7 +224,7 @@ Public Class FrmStarter
         ' 1 = Verein,
         ' 2 = Kreis,
         '3 = Preiskategorie (ohne Preis)
-        If SortVorschrift < 4 Then
+        If SortVorschrift < StarterSortierenNach.Schuetze1 Then
             locStarter_Gesamt.Sortieren(SortVorschrift)
             ElementeDarstellen()
             TsslAusgewählterStarter.Text = "Sortiert nach " & SortVorschrift.ToString
@@ -285,8 +279,7 @@ Public Class FrmStarter
                                    MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                 Me.Close()
             Else
-                Dim Dateiname As String = Data_file_path & "\" & DateiKuerzel & ".stxml"
-                locStarter_Gesamt.XMLSerialize(Dateiname)
+                locStarter_Gesamt.XMLSerialize(Data_file_path & "\" & DateiKuerzel & ".stxml")
             End If
         End If
         Me.Close()
@@ -322,7 +315,6 @@ Public Class FrmStarter
         ' Globales.AnzahlMannschaften explicitly.
         Dim AnzahlMannschaften = LvwStarter.Items.Count
         Dim NeueerStarter As New StarterDaten
-        Dim Listviewitem As New ListViewItem
         While True
 
 
