@@ -343,11 +343,9 @@ Public Class FrmVorbereitung
                     LogoFileName = GetFilename(.MyLogoFileName) ' need filename without Dir
                     ' Image.FromFile keeps the file open while the Image object lives.
                     ImageLogo = Image.FromFile(Data_file_path & LogoFileName)
-                    Dim OriginWidth As Integer
-                    OriginWidth = ImageLogo.Width
                     ' Height-to-width ratio, e.g. a 300×450 image gives 1.5 and the 120-pixel-wide
                     ' box becomes 180 high, so StretchImage keeps the proportions.
-                    ScaleFaktor = ImageLogo.Height / OriginWidth
+                    ScaleFaktor = ImageLogo.Height / ImageLogo.Width
                     ' get Logo from folder
                     PictureBoxLogo.Height = PictureBoxLogo.Width * ScaleFaktor
                     PictureBoxLogo.SizeMode = PictureBoxSizeMode.StretchImage
@@ -374,9 +372,7 @@ Public Class FrmVorbereitung
                 Try
                     LogoRFileName = GetFilename(.MyLogoRFileName) ' need filename without Dir
                     ImageLogoR = Image.FromFile(Data_file_path & LogoRFileName)
-                    Dim OriginWidth As Integer
-                    OriginWidth = ImageLogoR.Width
-                    ScaleFaktor = ImageLogoR.Height / OriginWidth
+                    ScaleFaktor = ImageLogoR.Height / ImageLogoR.Width
                     ' get Logo from folder
                     PictureBoxLogoR.Height = PictureBoxLogo.Width * ScaleFaktor
                     PictureBoxLogoR.SizeMode = PictureBoxSizeMode.StretchImage
@@ -544,11 +540,9 @@ Public Class FrmVorbereitung
                 If .ShowDialog = DialogResult.OK Then
                     Pfad = LoadDialog.FileName
                     ImageLogo = Image.FromFile(.FileName) ' save caption
-                    Dim OriginWidth As Integer
-                    OriginWidth = ImageLogo.Width
                     ' For example, an image 200 wide and 350 high gives 1.75, so the 120-wide box
                     ' becomes 210 high.
-                    ScaleFaktor = ImageLogo.Height / OriginWidth
+                    ScaleFaktor = ImageLogo.Height / ImageLogo.Width
                     ' The stored name is ".jpg" appended to what GetPurFilename returns for the
                     ' chosen path.
                     LogoFileName = GetPurFilename(.FileName) & ".jpg"
@@ -575,13 +569,12 @@ Public Class FrmVorbereitung
                 LblImage.Text = GetPurFilename(Pfad) 'cut suffix
                 ' Proposes the same base name in the data folder, e.g. "wappen" becomes
                 ' Data_file_path & "wappen.jpg".
-                Dim target As String = Data_file_path & LblImage.Text & ".jpg"
                 Dim savedialog As New SaveFileDialog
 
                 With savedialog
                     .InitialDirectory = Data_file_path
                     .CheckPathExists = True
-                    .FileName = target
+                    .FileName = Data_file_path & LblImage.Text & ".jpg"
                     .DefaultExt = "*.jpg"
                     .Filter = LblImage.Text & " (*.jpg)|*.jpg|Alle Dateien (*.*)|*.*"    ' don`t change here; GetPurFilename 
                     ' Cancelling here, or a failed write, keeps the name from the first step, though
@@ -622,9 +615,7 @@ Public Class FrmVorbereitung
                 If .ShowDialog = DialogResult.OK Then
                     Pfad = LoadDialog.FileName
                     ImageLogoR = Image.FromFile(.FileName) ' save caption
-                    Dim OriginWidth As Integer
-                    OriginWidth = ImageLogoR.Width
-                    ScaleFaktor = ImageLogoR.Height / OriginWidth
+                    ScaleFaktor = ImageLogoR.Height / ImageLogoR.Width
                     LogoRFileName = GetPurFilename(.FileName) & ".jpg"
                     ' The height comes from the left box's width, as in DatenInMaske.
                     PictureBoxLogoR.Height = PictureBoxLogo.Width * ScaleFaktor
@@ -643,13 +634,12 @@ Public Class FrmVorbereitung
             If Data_file_path <> Nothing And Pfad <> Nothing Then
                 TxtKommentar.Text = "Das importierte Logo wird in den Datenordner übernommen."
                 LblImage.Text = GetPurFilename(Pfad) 'cut suffix
-                Dim target As String = Data_file_path & LblImage.Text & ".jpg"
                 Dim savedialog As New SaveFileDialog
 
                 With savedialog
                     .InitialDirectory = Data_file_path
                     .CheckPathExists = True
-                    .FileName = target
+                    .FileName = Data_file_path & LblImage.Text & ".jpg"
                     .DefaultExt = "*.jpg"
                     .Filter = LblImage.Text & " (*.jpg)|*.jpg|Alle Dateien (*.*)|*.*"    ' don`t change here; GetPurFilename 
                     If .ShowDialog() = DialogResult.Cancel Then Exit Sub
