@@ -40,7 +40,6 @@ Public Class FrmDruckeStartlisteNeu
 
     Private Sub MyPrintDocument_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles MyPrintDocument.PrintPage
 
-        Dim txt1, txt2 As String
         Dim myFont As System.Drawing.Font
         Me.DoubleBuffered = True
         Me.SetStyle(ControlStyles.ResizeRedraw, True)
@@ -54,12 +53,10 @@ Public Class FrmDruckeStartlisteNeu
             ' Each comment line is printed at a fixed height (936 and 964) only when the checkbox
             ' is ticked and that box has text.
             If check_Kommentar.Checked And txtKommentar1.TextLength > 0 Then
-                txt1 = txtKommentar1.Text
-                .DrawString(txt1, New Drawing.Font("GenericSansSerif", 12, FontStyle.Italic), Drawing.Brushes.Black, 210, 936)
+                .DrawString(txtKommentar1.Text, New Drawing.Font("GenericSansSerif", 12, FontStyle.Italic), Drawing.Brushes.Black, 210, 936)
             End If
             If check_Kommentar.Checked And txtKommentar2.TextLength > 0 Then
-                txt2 = txtKommentar2.Text
-                .DrawString(txt2, New Drawing.Font("GenericSansSerif", 12, FontStyle.Italic), Drawing.Brushes.Black, 210, 964)
+                .DrawString(txtKommentar2.Text, New Drawing.Font("GenericSansSerif", 12, FontStyle.Italic), Drawing.Brushes.Black, 210, 964)
             End If
         End With
         With MyInhalt

@@ -102,7 +102,6 @@ Public Class FrmListendruck
                     ' 120 * (150 / 300) = 60. The / operator yields a Double, so CInt rounds
                     ' instead of truncating.
                     Dim intneueHöhe As Integer = CInt(intNeueBreite * (intHöheORG / intBreiteORG))
-                    Dim MyLogo = MyInhalt.Logo
                     g.DrawImage(MyInhalt.Logo, New RectangleF(x + 20, y, intNeueBreite, intneueHöhe), New RectangleF(0, 0, intBreiteORG, intHöheORG), GraphicsUnit.Pixel)
                 End If
 
@@ -111,7 +110,6 @@ Public Class FrmListendruck
                     Dim intHöheORG As Integer = MyInhalt.LogoR.Height
                     Dim intNeueBreite As Integer = 120
                     Dim intneueHöhe As Integer = CInt(intNeueBreite * (intHöheORG / intBreiteORG))
-                    Dim MyLogo = MyInhalt.LogoR
                     ' The right logo sits at the absolute x 620 rather than at an offset from x.
                     g.DrawImage(MyInhalt.LogoR, New RectangleF(620, y, intNeueBreite, intneueHöhe), New RectangleF(0, 0, intBreiteORG, intHöheORG), GraphicsUnit.Pixel)
                 End If
