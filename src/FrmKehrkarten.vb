@@ -25,7 +25,7 @@ Public Class FrmKehrkarten
     ''' <summary>
     ''' Schedule array built once, when the form is constructed, from whatever Globales.Spielplan
     ''' holds at that moment. Everything after the first two characters of element 0 is the round
-    ''' count, and the round loop reads the array in blocks of RunItAusgl entries starting at index
+    ''' count, and the round loop reads the array in blocks of BlockLaenge entries starting at index
     ''' 0.
     ''' </summary>
     Public mySpiegel As String() = Globales.GetSpiegel(Globales.Spielplan)
@@ -171,7 +171,7 @@ Public Class FrmKehrkarten
 
         ' Number of mySpiegel entries per match block; recomputed from the plan name inside the
         ' round loop.
-        Dim RunItAusgl As Integer = 4
+        Dim BlockLaenge As Integer = 4
 
         Dim myArrSpieler As String
         Dim myArrGegner As String
@@ -179,12 +179,12 @@ Public Class FrmKehrkarten
         Dim myBahnenum As String
         '
 
-        Dim KKbaumoffset, KKyoffset As Integer
+        Dim KKrahmenoffset, KKyoffset As Integer
 
         Dim LineKKraderY As Integer
         ' Bottom of a card's frame relative to its top: four header rows plus one row per round,
         ' which is 200 units for 6 rounds of 20-unit rows.
-        KKbaumoffset = myGridSize.Height * (AnzahlRunden + 4)
+        KKrahmenoffset = myGridSize.Height * (AnzahlRunden + 4)
 
         ' Vertical distance from one card to the next: the frame plus five rows for the totals
         ' row, footer and gap, 300 units in the same example.
@@ -206,15 +206,15 @@ Public Class FrmKehrkarten
             ' Each card scans the schedule from the start, because a team's entries are spread
             ' across every round.
             startMySpiegel = 0
-            Dim PresnPage As Integer
+            Dim PlatzAufSeite As Integer
 
             ' Slot index on the page, 0 for the top card. With PrintPageNr 2 and 3 cards per page,
             ' team 5 gives 5 - 3 - 1 = 1, the second slot. This matches the loop only when
             ' PrintFromStartNr equals (PrintPageNr - 1) * PrintKKProSeite + 1.
-            PresnPage = (vonNr - ((MyInhalt.PrintPageNr - 1) * MyInhalt.PrintKKProSeite)) - 1
+            PlatzAufSeite = (vonNr - ((MyInhalt.PrintPageNr - 1) * MyInhalt.PrintKKProSeite)) - 1
 
             ' Top of this card; slot 1 in the example starts at 40 + 300 = 340.
-            LineKKraderY = CInt(myRand_Y) + (KKyoffset * PresnPage)
+            LineKKraderY = CInt(myRand_Y) + (KKyoffset * PlatzAufSeite)
 
 
             ' Outer frame drawn with the heavy pen; its height covers the four header rows plus
@@ -224,56 +224,56 @@ Public Class FrmKehrkarten
             'senkrechte linien
 
             ' linie links 1
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (1), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (1), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (1), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (1), LineKKraderY + KKrahmenoffset)
             'linie fuer stockpunkte
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (2), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (2), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (2), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (2), LineKKraderY + KKrahmenoffset)
             ' The heavy divider at column 3 runs from the top, separating the lane, opponent and
             ' starter columns from the ends; thin lines starting at row 2 or 3 leave the band
             ' above them free for the titles.
-            g.DrawLine(GridPen1, myRand_X + (myGridSize_Width) * (3), LineKKraderY + (myGridSize_Height * 0), myRand_X + (myGridSize_Width) * (3), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen1, myRand_X + (myGridSize_Width) * (3), LineKKraderY + (myGridSize_Height * 0), myRand_X + (myGridSize_Width) * (3), LineKKraderY + KKrahmenoffset)
             'links schwach
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (4), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (4), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (4), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (4), LineKKraderY + KKrahmenoffset)
 
             ' kehren block linie1 linkes eck block2
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (5), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (5), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (5), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (5), LineKKraderY + KKrahmenoffset)
             'linie3
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (6), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (6), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (6), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (6), LineKKraderY + KKrahmenoffset)
             'linie 4 summe
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (7), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (7), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (7), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (7), LineKKraderY + KKrahmenoffset)
             ' Columns 3 to 8 are the six end cells labelled 1 to 6 below; column 9 starts the sum
             ' block.
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (8), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (8), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (8), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (8), LineKKraderY + KKrahmenoffset)
 
             'stockpunkte summe
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (9), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (9), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (9), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (9), LineKKraderY + KKrahmenoffset)
             'strafpunkte
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (11), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (11), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (11), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (11), LineKKraderY + KKrahmenoffset)
             'gewinnpunkte
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (12), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (12), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (12), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (12), LineKKraderY + KKrahmenoffset)
 
 
             ' The heavy line at column 13 runs one row past the frame to close the right side of
             ' the totals box; column 13 itself holds the round numbers.
             g.DrawLine(GridPen1, myRand_X + (myGridSize_Width) * (13), LineKKraderY + (myGridSize_Height * 0), myRand_X + (myGridSize_Width) * (13), LineKKraderY + (myGridSize_Height * (AnzahlRunden + 5)))
             ' Schwarze Linie links gegner
-            g.DrawLine(GridPen1, myRand_X + (myGridSize_Width) * (14), LineKKraderY + (myGridSize_Height * 0), myRand_X + (myGridSize_Width) * (14), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen1, myRand_X + (myGridSize_Width) * (14), LineKKraderY + (myGridSize_Height * 0), myRand_X + (myGridSize_Width) * (14), LineKKraderY + KKrahmenoffset)
             'gegner kehren nummern
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (15), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (15), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (15), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (15), LineKKraderY + KKrahmenoffset)
             ' Opponent end cells take columns 14 to 19, the same six-cell pattern as the card
             ' team's.
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (16), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (16), LineKKraderY + KKbaumoffset)
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (17), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (17), LineKKraderY + KKbaumoffset)
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (18), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (18), LineKKraderY + KKbaumoffset)
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (19), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (19), LineKKraderY + KKbaumoffset)
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (20), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (20), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (16), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (16), LineKKraderY + KKrahmenoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (17), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (17), LineKKraderY + KKrahmenoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (18), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (18), LineKKraderY + KKrahmenoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (19), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (19), LineKKraderY + KKrahmenoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (20), LineKKraderY + (myGridSize_Height * 3), myRand_X + (myGridSize_Width) * (20), LineKKraderY + KKrahmenoffset)
 
             ' gegner stockpunkte Strafe Gewinnpunkte summe Block4
 
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (22), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (22), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (22), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (22), LineKKraderY + KKrahmenoffset)
             ' Columns 20 to 24 repeat the stick-point sum, penalty and win columns for the
             ' opponent; each row's opponent club text is drawn from column 24.
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (23), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (23), LineKKraderY + KKbaumoffset)
-            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (24), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (24), LineKKraderY + KKbaumoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (23), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (23), LineKKraderY + KKrahmenoffset)
+            g.DrawLine(GridPen2, myRand_X + (myGridSize_Width) * (24), LineKKraderY + (myGridSize_Height * 2), myRand_X + (myGridSize_Width) * (24), LineKKraderY + KKrahmenoffset)
 
             ' waagerechte linien
 
@@ -476,9 +476,9 @@ Public Class FrmKehrkarten
                         ' Block size depends on the plan: 7 entries for '8auf3', 5 for '10auf4',
                         ' otherwise 4. It also decides whether positions +5 and +6 are checked
                         ' below.
-                        RunItAusgl = 4
-                        If Globales.Spielplan = "8auf3" Then RunItAusgl = 7
-                        If Globales.Spielplan = "10auf4" Then RunItAusgl = 5
+                        BlockLaenge = 4
+                        If Globales.Spielplan = "8auf3" Then BlockLaenge = 7
+                        If Globales.Spielplan = "10auf4" Then BlockLaenge = 5
 
 
                         ' Card team at position +1: the opponent is at +2, and the starter column
@@ -536,7 +536,7 @@ Public Class FrmKehrkarten
                         End If
 
                         ' aussetzer hier LightGray
-                        If RunItAusgl > 4 Then
+                        If BlockLaenge > 4 Then
                             ' Only blocks larger than 4 have positions +5 and +6, and a match
                             ' there is greyed as a bye in the same way.
                             If myArrSpieler = mySpiegel(startMySpiegel + 5) Then
@@ -559,18 +559,18 @@ Public Class FrmKehrkarten
                         ' Steps to the next block of the same size. A matching block also advances
                         ' here, which does no harm because the round's start is recomputed after
                         ' the loop.
-                        startMySpiegel = startMySpiegel + RunItAusgl
+                        startMySpiegel = startMySpiegel + BlockLaenge
 
                     Else
-                        ' An 'x' stops the search; RunItAusgl keeps its earlier value, and the
+                        ' An 'x' stops the search; BlockLaenge keeps its earlier value, and the
                         ' jump below uses it.
                         OKflag = True
 
                     End If
                 Loop Until OKflag = True
-                ' Each round spans RunItAusgl * BahnenProRunde entries. For '8auf3' that is 7 * 3 =
+                ' Each round spans BlockLaenge * BahnenProRunde entries. For '8auf3' that is 7 * 3 =
                 ' 21, so round 2 begins at index 21.
-                startMySpiegel = RunItAusgl * BahnenProRunde * thisDurchgang
+                startMySpiegel = BlockLaenge * BahnenProRunde * thisDurchgang
             Next
 
             ' Footer under the frame: organiser and file tag on the left at rows AnzahlRunden + 4
