@@ -261,12 +261,12 @@ Public Class FrmMain
         Try
             Dim kkdialog As New FrmKehrkarten
 
-            Dim VTeamList As String() = GetSpiegel(Spielplan)
+            Dim Spiegel As String() = GetSpiegel(Spielplan)
             Dim inhalt As New ClassKehrPrint()
 
             ' The number of games comes from the first GetSpiegel entry after its first two
             ' characters.
-            inhalt.PrintAnzahlSpiele = CInt(VTeamList(0).Substring(2))
+            inhalt.PrintAnzahlSpiele = CInt(Spiegel(0).Substring(2))
             ' The checks run in order so that the later one wins: 10 or more games give 2 cards
             ' per page, 5 to 9 give 3, and fewer than 5 give 4.
             If inhalt.PrintAnzahlSpiele > 9 Then
