@@ -1,5 +1,5 @@
-' The job "Auswerten": FrmAuswertung sums the tournament's scores (locBW_Gesamt) per team and
-' ranks them with Auswertung_Gesamt.Bubble_Okt22; GetAnzahlSpiele gives the rounds of the title.
+' FrmAuswertung sums the tournament's scores (locBW_Gesamt) per team and ranks them with
+' Auswertung_Gesamt.Bubble_Okt22; GetAnzahlSpiele gives the rounds of the title.
 <TestFixture>
 Public Class AuswertungTests
 

@@ -1,6 +1,6 @@
-' The job "Drucken": FrmMain hands each print dialog its content (ClassStartL, ClassQPrint,
-' ClassKehrPrint, ClassBahnPrint) and the dialog draws the page from it and from the tournament's
-' globals, which FrmVorbereitung sets from its boxes.
+' FrmMain hands each print dialog its content (ClassStartL, ClassQPrint, ClassKehrPrint,
+' ClassBahnPrint) and the dialog draws the page from it and from the tournament's globals, which
+' FrmVorbereitung sets from its boxes.
 <TestFixture>
 Public Class DruckTests
 
@@ -87,8 +87,8 @@ Public Class DruckTests
         Assert.That(Streifen(Seite, Color.LightGray, 100), [Is].EqualTo(2))
     End Sub
 
-    ' The job "Bahnkarten": FrmMain prints four lane cards a page, each page starting at the game and
-    ' lane that GetPrintarray gives, for the games of GetSpiegel on every lane.
+    ' FrmMain prints four lane cards a page, each page starting at the game and lane that
+    ' GetPrintarray gives, for the games of GetSpiegel on every lane.
     <TestCase("8auf4", 4)>
     <TestCase("13auf6", 6)>
     Public Sub GetPrintarrayBeginntJedeSeiteBeiDerNaechstenBahnkarte(Plan As String, Bahnen As Integer)
