@@ -245,12 +245,11 @@ Public Class FrmMain
                 ' A new dialog is built for each page, and Cancel stops the remaining pages.
                 Dim qdialog As New FrmQuittungen
                 Dim res = qdialog.DialogDarstellen(inhalt)
+                qdialog.Dispose()
 
                 If res = DialogResult.Cancel Then
-                    qdialog.Dispose()
                     Exit Sub
                 End If
-                qdialog.Dispose()
             Next
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -290,12 +289,12 @@ Public Class FrmMain
             For x = 1 To inhalt.PrintDINA4_Seiten
                 inhalt.PrintPageNr = x
                 inhalt.PrintFromStartNr = (x - 1) * inhalt.PrintKKProSeite + 1
-                ' The same dialog instance is reused for every page, and disposed after the last.
+                ' The same dialog instance is reused for every page; Cancel leaves the loop, and the
+                ' dialog is disposed after it.
                 Dim res = kkdialog.DialogDarstellen(inhalt)
 
                 If res = DialogResult.Cancel Then
-                    kkdialog.Dispose()
-                    Exit Sub
+                    Exit For
                 End If
             Next
             kkdialog.Dispose()
@@ -378,8 +377,7 @@ Public Class FrmMain
                 Dim res = bkdialog.DialogDarstellen(inhalt)
 
                 If res = DialogResult.Cancel Then
-                    bkdialog.Dispose()
-                    Exit Sub
+                    Exit For
                 End If
             Next
             bkdialog.Dispose()
